@@ -1,0 +1,385 @@
+Imports DDXLibrary
+
+Partial Public Class winstartup
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Private Sub SetCheckupFormSizePosition()
+        If DDX.Registry.RegIntegerRead("StartupMgr", "Firstloadsize", 0) = 1 Then
+            Me.Width = DDX.Registry.RegIntegerRead("StartupMgr", "Width", 0)
+            Me.Height = DDX.Registry.RegIntegerRead("StartupMgr", "Height", 0)
+            Me.WindowState = CType(DDX.Registry.RegIntegerRead("StartupMgr", "State", 0), FormWindowState)
+            ' A stored X of 0 counts as "no saved position", so a window saved at the left screen
+            ' edge opens centred instead.
+            If DDX.Registry.RegIntegerRead("StartupMgr", "X", 0) = 0 Then
+                Me.StartPosition = FormStartPosition.CenterScreen
+                Me.Left = CInt(Me.Left + Me.Width / 2 - (Me.Width / 2))
+                Me.Top = CInt(Me.Top + Me.Height / 2 - (Me.Height / 2))
+            Else
+                Me.Left = DDX.Registry.RegIntegerRead("StartupMgr", "X", 0)
+                Me.Top = DDX.Registry.RegIntegerRead("StartupMgr", "Y", 0)
+            End If
+        Else
+            Me.StartPosition = FormStartPosition.CenterScreen
+            ' Only the first run lands here; later runs restore the saved size, state and
+            ' position.
+            DDX.Registry.RegIntegerWrite("StartupMgr", "firstloadsize", 1)
+        End If
+
+        ' The always-on-top choice is read from the shared "Main" section, not "StartupMgr"; any
+        ' nonzero value turns it on.
+        Me.TopMost = DDX.Registry.RegIntegerRead("Main", "AlwaysonTop", 0)
+    End Sub
+
+
+    Private Sub NavBarItem2_LinkClicked(ByVal sender As Object, ByVal e As DevExpress.XtraNavBar.NavBarLinkEventArgs) Handles NavBarItem2.LinkClicked
+        ' The action follows the caption text, so it must match these strings exactly.
+        Select Case NavBarItem2.Caption
+            Case "Disable Program"
+                RichListView1.FocusedItem.Checked = False
+            Case "Enable Program"
+                RichListView1.FocusedItem.Checked = True
+        End Select
+    End Sub
+
+    Private Sub BarButtonItem16_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem16.ItemClick
+        RefreshAll()
+    End Sub
+
+
+    ''' <summary>
+    ''' Image lists and arrays are cleared first so image and array indexes restart from zero with
+    ''' the new entries.
+    ''' </summary>
+    Private Sub RefreshAll()
+        Me.Cursor = Cursors.WaitCursor
+        Dataview_IL.Images.Clear()
+        Listview1_IL.Images.Clear()
+        ClearArrays()
+
+        PopulateRegistryStartups()
+        PopulateStartup()
+        ' Lets the wait cursor and window repaint between loading and building the list.
+        Application.DoEvents()
+
+        PopulateStartupListview()
+        Me.Cursor = Cursors.Arrow
+        Application.DoEvents()
+
+        If RichListView1.Items.Count > 0 Then
+            RichListView1.Items(0).Selected = True
+        End If
+
+        BarStaticItem1.Caption = CountCheckedItems(True, RichListView1) & " out of " & RichListView1.Items.Count & " Programs starting with Windows"
+    End Sub
+
+
+    Private Sub ToolStripMenuItem2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
+        PopulateStartup()
+    End Sub
+
+    Private Sub NavBarItem1_LinkClicked(ByVal sender As Object, ByVal e As DevExpress.XtraNavBar.NavBarLinkEventArgs) Handles NavBarItem1.LinkClicked
+        NewStartupProgram()
+    End Sub
+    Private Sub NewStartupProgram()
+
+        ' The dialog is shown again after an invalid path and is only left by Cancel or a
+        ' successful add; its fields are reset on every pass, so the user's input is cleared each
+        ' time.
+        Do While 1 = 1
+            newstartup.ButtonEdit1.Text = ""
+            newstartup.CheckEdit1.Checked = False
+            newstartup.TextBox1.Text = ""
+            newstartup.XtraTabControl1.SelectedTabPageIndex = 0
+            Dim Result As DialogResult = newstartup.ShowDialog
+
+            If Result = Windows.Forms.DialogResult.OK Then
+                Dim Path As String = newstartup.ButtonEdit1.Text
+                Dim CommandArgs As String = ""
+                Dim Prod As String
+                Dim CompName As String
+                Dim Path1 As String
+                Dim FileName As String
+                Dim EXE As String
+                Dim Manufacturer As String
+                Dim Comment As String
+
+                ' PathBreakdown fills all the output variables; False means the path could not be
+                ' resolved.
+                If PathBreakdown(Path, Path1, CompName, FileName, EXE, Prod, Comment, Manufacturer, CommandArgs) = True Then
+                    ' With no EXE name the file name is used as the registry value name and
+                    ' shortcut name.
+                    If EXE = "" Then
+                        EXE = FileName
+                    End If
+
+                    ' Unchecked means the default target, the current user's Run key; an existing
+                    ' value with the same name is overwritten.
+                    Select Case newstartup.CheckEdit1.Checked
+
+                        Case False
+                            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\" & RunLocalPath, EXE, newstartup.ButtonEdit1.Text)
+                        Case True
+                            ' RadioGroup1 picks all users (0) or the current user (1); RadioGroup2
+                            ' picks a startup-folder shortcut (0), Run (1) or RunOnce (2).
+                            Select Case newstartup.RadioGroup1.SelectedIndex
+                                Case 0
+                                    Select Case newstartup.RadioGroup2.SelectedIndex
+                                        Case 0
+                                            BuildShortcut(AllUserStartup & "\" & EXE & ".lnk", Path1 & "\" & CompName, Path1 & "\" & CompName, Prod)
+
+                                        Case 1
+                                            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\" & RunLocalPath, EXE, newstartup.ButtonEdit1.Text)
+                                        Case 2
+                                            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\" & RunOnceLocalPath, EXE, newstartup.ButtonEdit1.Text)
+                                    End Select
+
+                                Case 1
+                                    Select Case newstartup.RadioGroup2.SelectedIndex
+                                        Case 0
+                                            BuildShortcut(LocalUserStartup & "\" & EXE & ".lnk", Path1 & "\" & CompName, Path1 & "\" & CompName, Prod)
+                                        Case 1
+                                            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\" & RunLocalPath, EXE, newstartup.ButtonEdit1.Text)
+                                        Case 2
+                                            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\" & RunOnceLocalPath, EXE, newstartup.ButtonEdit1.Text)
+                                    End Select
+                            End Select
+
+                            If newstartup.TextBox1.Text <> "" Then
+                                Dim s() As String
+                                ' One description line per text-box line; a trailing newline
+                                ' leaves an empty last element.
+                                s = Split(newstartup.TextBox1.Text, Chr(13) + Chr(10))
+                                ' The value name joins component name and manufacturer with "|",
+                                ' one multi-string per program.
+                                My.Computer.Registry.SetValue(DDX.Common.SevenFixRegistry(True) & "\StartupMgr\Apps\", CompName & "|" & Manufacturer, s, Microsoft.Win32.RegistryValueKind.MultiString)
+                            End If
+
+                    End Select
+
+                    RefreshAll()
+                    Exit Do
+                Else
+                    ddxMsg.DisplayLocal("The path you have selected does not exist.  Please enter a correct path before continuing.", "Invalid Path", 0, DDX.Common.GetFileImage("res_32x32_critical"), MessageBoxDefaultButton.Button1, "OK", "OK", "OK")
+                End If
+            Else
+                Exit Do
+            End If
+        Loop
+
+    End Sub
+
+    Private Sub BarCheckItem8_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarCheckItem8.CheckedChanged
+        ' This item is forced back to checked, so it can never be turned off.
+        BarCheckItem8.Checked = True
+    End Sub
+
+    Private Sub BarCheckItem5_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarCheckItem5.CheckedChanged
+        ' Showing or hiding a column resets its width, so a width the user dragged is lost on each
+        ' toggle.
+        RichListView1.Columns(1).Visible = BarCheckItem5.Checked
+        RichListView1.Columns(1).Width = 100
+        DDX.Registry.RegIntegerWrite("StartupMgr", "Column_Manufacturer", BarCheckItem5.Checked)
+    End Sub
+
+    Private Sub BarCheckItem6_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarCheckItem6.CheckedChanged
+        RichListView1.Columns(2).Visible = BarCheckItem6.Checked
+        RichListView1.Columns(2).Width = 100
+        DDX.Registry.RegIntegerWrite("StartupMgr", "Column_Rank", BarCheckItem6.Checked)
+    End Sub
+
+    Private Sub BarCheckItem7_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarCheckItem7.CheckedChanged
+        RichListView1.Columns(3).Visible = BarCheckItem7.Checked
+        RichListView1.Columns(3).Width = 180
+        DDX.Registry.RegIntegerWrite("StartupMgr", "Column_Target", BarCheckItem7.Checked)
+    End Sub
+
+    Private Sub BarCheckItem9_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarCheckItem9.CheckedChanged
+        RichListView1.Columns(4).Visible = BarCheckItem9.Checked
+        RichListView1.Columns(4).Width = 180
+        DDX.Registry.RegIntegerWrite("StartupMgr", "Column_Location", BarCheckItem9.Checked)
+    End Sub
+
+    Private Sub BarCheckItem3_CheckedChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarCheckItem3.CheckedChanged
+        PanelControl2.Visible = BarCheckItem3.Checked
+        With GroupControl1
+            Select Case BarCheckItem3.Checked
+                Case True
+                    .Left = 202
+                    ' With the side panel shown, the group box starts past it and shrinks by the
+                    ' panel width plus a 3-pixel margin.
+                    .Width = PanelControl1.Width - PanelControl2.Width - 3
+                Case False
+                    .Left = 2
+                    .Width = PanelControl1.Width - 3
+            End Select
+        End With
+        DDX.Registry.RegIntegerWrite("StartupMgr", "VisibleSidePanel", BarCheckItem3.Checked)
+
+    End Sub
+
+    Private Sub LabelControl4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelControl4.Click
+        LaunchSubmit()
+    End Sub
+
+    Private Sub LaunchSubmit()
+        ' The hand cursor is the only signal that the focused program can be reported; otherwise
+        ' the click does nothing.
+        If LabelControl4.Cursor = Cursors.Hand Then
+            Dim ID As Integer
+
+            Try
+                ' FocusedItem's Tag is the index into the parallel Array_ lists; with no focused
+                ' item or a non-numeric tag the action is dropped.
+                ID = RichListView1.FocusedItem.Tag
+            Catch ex As Exception
+                Exit Sub
+            End Try
+
+            ' Every user-supplied field is URL-encoded before it goes into the query string.
+            Dim URL As Object = DDX.Common.Domain("") & "/submit-startup/index.php?cmdline=" & EncodeURL(Array_Command.Item(ID)) & "&prodname=" & EncodeURL(Array_Value.Item(ID)) & "&publisher=" & EncodeURL(Array_Publisher.Item(ID)) & "&rnd=" & DDX.Common.RndNum() & "&key="
+            ' The key is the MD5 of the lowercased product name, so names differing only in case
+            ' give the same key.
+            URL = URL & DDX.Common.MD5(LCase(Array_Value.Item(ID)))
+            DDX.Common.BrowseTo(URL, "", True)
+        End If
+    End Sub
+
+    Private Sub LabelControl4_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelControl4.MouseEnter
+        ' Only the exact "Unknown (Report Program)" text is underlined as a link.
+        If LabelControl4.Text = "Unknown (Report Program)" Then
+            LabelControl4.Font = New Font("Tahoma", 8, FontStyle.Underline)
+        Else
+            LabelControl4.Font = New Font("Tahoma", 8, FontStyle.Regular)
+        End If
+    End Sub
+
+    Private Sub LabelControl4_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelControl4.MouseLeave
+        LabelControl4.Font = New Font("Tahoma", 8, FontStyle.Regular)
+    End Sub
+
+    Private Sub NavBarGroupControlContainer2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NavBarGroupControlContainer2.Click
+
+    End Sub
+
+    Private Sub NavBarGroupControlContainer2_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NavBarGroupControlContainer2.MouseEnter
+        ' Moving over the container clears any underline left on the label.
+        LabelControl4.Font = New Font("Tahoma", 8, FontStyle.Regular)
+    End Sub
+
+    Private Sub NavBarGroupControlContainer2_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NavBarGroupControlContainer2.MouseMove
+        LabelControl4.Font = New Font("Tahoma", 8, FontStyle.Regular)
+    End Sub
+
+    Private Sub BarCheckItem1_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarCheckItem1.CheckedChanged
+        Bar1.Visible = BarCheckItem1.Checked
+        DDX.Registry.RegIntegerWrite("StartupMgr", "Toolbar", BarCheckItem1.Checked)
+    End Sub
+
+    Private Sub BarCheckItem2_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarCheckItem2.CheckedChanged
+        Bar3.Visible = BarCheckItem2.Checked
+        DDX.Registry.RegIntegerWrite("StartupMgr", "Statusbar", BarCheckItem2.Checked)
+    End Sub
+
+    Private Sub BarButtonItem4_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem4.ItemClick
+        DeleteStartupEntry()
+    End Sub
+
+    Private Sub NavBarItem3_LinkClicked(ByVal sender As Object, ByVal e As DevExpress.XtraNavBar.NavBarLinkEventArgs) Handles NavBarItem3.LinkClicked
+        DeleteStartupEntry()
+    End Sub
+
+    Private Sub BarButtonItem17_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem17.ItemClick
+        DeleteStartupEntry()
+    End Sub
+
+    Private Sub DeleteStartupEntry()
+        Dim ID As Integer
+
+        Try
+            ID = RichListView1.FocusedItem.Tag
+        Catch ex As Exception
+            Exit Sub
+        End Try
+        Try
+            ' Button2 (Cancel) is the default, so deleting needs an explicit choice; any failure
+            ' below is swallowed and the list is not refreshed.
+            Dim Result As DialogResult = ddxMsg.DisplayLocal(Array_Value(ID) & Chr(13) + Chr(10) & Chr(13) + Chr(10) & "Are you sure you want to delete this startup entry?" & Chr(13) + Chr(10) & Chr(13) + Chr(10) & "Note:  If you uncheck an item, it will not start with Windows but will remain available to re-enable it later.", "Confirm Delete", 1, DDX.Common.GetFileImage("res_32x32_info"), MessageBoxDefaultButton.Button2, "Delete", "Cancel", "OK")
+            If Result = Windows.Forms.DialogResult.Yes Then
+                ' Unchecked items are disabled entries kept under the MSConfig keys in HKLM, so
+                ' deleting one removes that key rather than the live entry.
+                Select Case RichListView1.FocusedItem.Checked
+                    Case False
+                        ' A node containing a drive colon marks a startup-folder shortcut; any
+                        ' other node is a registry Run key path.
+                        If InStr(Array_Node(ID), ":") <> 0 Then
+                            ' Disabled folder entries are keyed by their full file path with each
+                            ' backslash turned into "^", since a backslash would split the
+                            ' registry key name.
+                            DDX.Registry.DeleteKey(Microsoft.Win32.Registry.LocalMachine, MSConfigStartupPath & "\" & Replace(Array_Extra(ID), "\", "^"))
+                        Else
+                            DDX.Registry.DeleteKey(Microsoft.Win32.Registry.LocalMachine, MSConfigPath & "\" & Array_Value(ID))
+                        End If
+                    Case True
+                        If InStr(Array_Node(ID), ":") <> 0 Then
+                            ' For an enabled folder entry the shortcut file itself is deleted.
+                            My.Computer.FileSystem.DeleteFile(Array_Extra(ID))
+                        Else
+                            ' For an enabled registry entry only the named value is removed from
+                            ' its Run key in the stored hive.
+                            DDX.Registry.DeleteValue(DDX.Registry.ConvertHive(Array_HKEY(ID)), Array_Node(ID), Array_Value(ID))
+                        End If
+                End Select
+                RefreshAll()
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub EditStartupDetails()
+        ' On OK only the startup-folder entries are reloaded before the list is rebuilt; registry
+        ' entries are not re-read.
+        Dim Result As DialogResult = winstartupprop.ShowDialog
+        If Result = Windows.Forms.DialogResult.OK Then
+            Me.Cursor = Cursors.WaitCursor
+            PopulateStartup()
+            PopulateStartupListview()
+            Me.Cursor = Cursors.Arrow
+        Else
+
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Any path other than the two startup folders returns Nothing; the match is exact text.
+    ''' </summary>
+    Private Function ReturnStartupString(ByVal Path As String) As String
+        Select Case Path
+            Case LocalUserStartup
+                Return "Startup"
+            Case AllUserStartup
+                Return "Common Startup"
+        End Select
+
+    End Function
+
+    Private Sub BarButtonItem3_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem3.ItemClick
+        Select Case NavBarItem2.Caption
+            Case "Disable Program"
+                RichListView1.FocusedItem.Checked = False
+            Case "Enable Program"
+                RichListView1.FocusedItem.Checked = True
+        End Select
+    End Sub
+
+    Private Sub BarCheckItem10_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarCheckItem10.CheckedChanged
+        DDX.Registry.RegIntegerWrite("StartupMgr", "ShowActive", BarCheckItem10.Checked)
+        ' Items 10 and 11 mirror each other; only this handler saves the setting and rebuilds the
+        ' list.
+        BarCheckItem11.Checked = BarCheckItem10.Checked
+        PopulateStartupListview()
+    End Sub
+
+    Private Sub BarCheckItem11_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarCheckItem11.CheckedChanged
+        BarCheckItem10.Checked = BarCheckItem11.Checked
+    End Sub
+End Class
