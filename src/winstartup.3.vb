@@ -100,7 +100,7 @@ Partial Public Class winstartup
     ''' </summary>
     Private Sub RunRegistryScan(ByVal H_KEY As Microsoft.Win32.RegistryKey, ByVal Path As String, Optional ByVal LastRun As Boolean = False)
         'get all keys in startup of subkey
-        Dim SearchDirectory As String = Strings.Left(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData, InStrRev(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData, "\") - 1)
+        Dim SearchDirectory As String = Strings.Left(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData, InStrRev(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData, IO.Path.DirectorySeparatorChar) - 1)
 
         Dim KeyFinderValue As String = Path
         Dim Directory, FileName, Argument, Flags, ExecutablePath, DisplayName, FileIdentifier, FullPath As String

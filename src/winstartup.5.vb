@@ -74,7 +74,7 @@ Partial Public Class winstartup
 
 
     Private Sub ToolStripMenuItem2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
-        PopulateStartup()
+        RefreshAll()
     End Sub
 
     Private Sub NavBarItem1_LinkClicked(ByVal sender As Object, ByVal e As DevExpress.XtraNavBar.NavBarLinkEventArgs) Handles NavBarItem1.LinkClicked
@@ -217,7 +217,7 @@ Partial Public Class winstartup
 
     End Sub
 
-    Private Sub LabelControl4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelControl4.Click
+    Private Sub LabelControl4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelControl4.Click, PictureBox2.Click
         LaunchSubmit()
     End Sub
 
@@ -336,14 +336,11 @@ Partial Public Class winstartup
     End Sub
 
     Private Sub EditStartupDetails()
-        ' On OK only the startup-folder entries are reloaded before the list is rebuilt; registry
-        ' entries are not re-read.
+        ' On OK the whole list is reloaded, since the entry may have moved between the registry
+        ' and the startup folders.
         Dim Result As DialogResult = winstartupprop.ShowDialog
         If Result = Windows.Forms.DialogResult.OK Then
-            Me.Cursor = Cursors.WaitCursor
-            PopulateStartup()
-            PopulateStartupListview()
-            Me.Cursor = Cursors.Arrow
+            RefreshAll()
         Else
 
         End If
@@ -362,7 +359,7 @@ Partial Public Class winstartup
 
     End Function
 
-    Private Sub BarButtonItem3_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem3.ItemClick
+    Private Sub BarButtonItem3_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem3.ItemClick, BarButtonItem20.ItemClick
         Select Case NavBarItem2.Caption
             Case "Disable Program"
                 RichListView1.FocusedItem.Checked = False
@@ -381,5 +378,229 @@ Partial Public Class winstartup
 
     Private Sub BarCheckItem11_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarCheckItem11.CheckedChanged
         BarCheckItem10.Checked = BarCheckItem11.Checked
+    End Sub
+
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        ' Stops the timer first so one tick gives exactly one reload.
+        Timer1.Enabled = False
+        RefreshAll()
+    End Sub
+
+    Private Sub SetToggleCaptions(ByVal Checked As Boolean)
+        ' NavBarItem2_LinkClicked and BarButtonItem3_ItemClick act on these captions.
+        If Checked = True Then
+            NavBarItem2.Caption = "Disable Program"
+            BarButtonItem20.Caption = "Disable &Program"
+            ToolStripMenuItem1.Text = "Disable &Program"
+            BarButtonItem3.Caption = "Disable"
+        Else
+            NavBarItem2.Caption = "Enable Program"
+            BarButtonItem20.Caption = "Enable &Program"
+            ToolStripMenuItem1.Text = "Enable &Program"
+            BarButtonItem3.Caption = "Enable"
+        End If
+    End Sub
+
+    Private Sub RichListView1_AfterSelect(ByVal sender As Object, ByVal e As LidorSystems.IntegralUI.ObjectEventArgs) Handles RichListView1.AfterSelect
+        Dim ID As Integer
+        Try
+            ' Tag is the index into the parallel Array_ lists and into Dataview_IL.
+            ID = e.Object.Tag
+        Catch ex As Exception
+            Exit Sub
+        End Try
+
+        Try
+            LabelControl1.Text = e.Object.SubItems(1).Text
+            LabelControl2.Text = e.Object.SubItems(0).Text
+            LabelControl3.Text = Array_Description(ID)
+            PictureBox1.Image = Dataview_IL.Images(ID)
+            BarStaticItem2.Caption = "Target: " & Array_Command(ID)
+            ' Only a trusted program gets the arrow cursor; the others can be reported.
+            Select Case Array_Rank(ID)
+                Case "Trusted"
+                    LabelControl4.Text = "Trusted Program"
+                    LabelControl4.ForeColor = Color.Black
+                    LabelControl4.Cursor = Cursors.Arrow
+                    PictureBox2.Cursor = Cursors.Arrow
+                    PictureBox2.Image = DDX.Common.GetFileImage("res_16x16_exists")
+                Case "Not Trusted"
+                    LabelControl4.Text = "Not Trusted Program"
+                    LabelControl4.ForeColor = Color.Blue
+                    LabelControl4.Cursor = Cursors.Hand
+                    PictureBox2.Cursor = Cursors.Hand
+                    PictureBox2.Image = DDX.Common.GetFileImage("res_16x16_dont")
+                Case Else
+                    LabelControl4.Text = "Unknown (Report Program)"
+                    LabelControl4.ForeColor = Color.Blue
+                    LabelControl4.Cursor = Cursors.Hand
+                    PictureBox2.Cursor = Cursors.Hand
+                    PictureBox2.Image = DDX.Common.GetFileImage("res_16x16_usertrust")
+            End Select
+            SetToggleCaptions(e.Object.Checked)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Unchecking moves the entry aside and records it under the MSConfig keys; checking restores
+    ''' it from that record and deletes the record.
+    ''' </summary>
+    Private Sub RichListView1_AfterCheck(ByVal sender As Object, ByVal e As LidorSystems.IntegralUI.ObjectEventArgs) Handles RichListView1.AfterCheck
+        Dim Item As LidorSystems.IntegralUI.Lists.ListViewItem = e.Object
+        Dim ID As Integer = Item.Tag
+        Dim ProgName As String = Item.SubItems(0).Text
+        Dim MSCFGReg As String
+
+        Select Case Item.Checked
+            Case True
+                ' Only a Yes goes on to enable an entry whose file is missing.
+                If Array_Status(ID) = "Missing" Then
+                    If ddxMsg.DisplayLocal("The file this entry starts could not be found." & Chr(13) + Chr(10) & Chr(13) + Chr(10) & "Enable it anyway?", "Missing File", ddxMsg.DDXButtons.OKCancel, DDX.Common.GetFileImage("res_32x32_critical"), MessageBoxDefaultButton.Button1, "Enable", "Cancel", "OK") <> Windows.Forms.DialogResult.Yes Then
+                        Exit Sub
+                    End If
+                End If
+                Try
+                    ' A node containing a drive colon marks a startup-folder shortcut.
+                    If InStr(Array_Node(ID), ":") = 0 Then
+                        MSCFGReg = HKLM & MSConfigPath & ProgName
+                        Dim RunKey As String = DDX.Registry.ConvertHive(My.Computer.Registry.GetValue(MSCFGReg, "hkey", "")).Name & "\" & My.Computer.Registry.GetValue(MSCFGReg, "key", "")
+                        My.Computer.Registry.SetValue(RunKey, ProgName, My.Computer.Registry.GetValue(MSCFGReg, "command", ""))
+                        DDX.Registry.DeleteKey(Microsoft.Win32.Registry.LocalMachine, MSConfigPath & ProgName)
+                    Else
+                        MSCFGReg = HKLM & MSConfigStartupPath & Replace(Array_Extra(ID), "\", "^")
+                        ' The shortcut goes back from its backup before the record is deleted.
+                        My.Computer.FileSystem.MoveFile(My.Computer.Registry.GetValue(MSCFGReg, "backup", ""), My.Computer.Registry.GetValue(MSCFGReg, "path", ""))
+                        DDX.Registry.DeleteKey(Microsoft.Win32.Registry.LocalMachine, MSConfigStartupPath & Replace(Array_Extra(ID), "\", "^"))
+                    End If
+                Catch ex As Exception : End Try
+            Case False
+                Try
+                    If InStr(Array_Node(ID), ":") = 0 Then
+                        DDX.Registry.DeleteValue(DDX.Registry.ConvertHive(Array_HKEY(ID)), Array_Node(ID), ProgName)
+                        MSCFGReg = HKLM & MSConfigPath & ProgName
+                        My.Computer.Registry.SetValue(MSCFGReg, "command", Array_Command(ID))
+                        My.Computer.Registry.SetValue(MSCFGReg, "hkey", Array_HKEY(ID))
+                        My.Computer.Registry.SetValue(MSCFGReg, "item", ProgName)
+                        My.Computer.Registry.SetValue(MSCFGReg, "key", Array_Node(ID))
+                        My.Computer.Registry.SetValue(MSCFGReg, "inimapping", "0")
+                    Else
+                        ' The shortcut moves to windir\pss, named with its location appended, for
+                        ' example "app.lnkStartup".
+                        Dim Location As String = ReturnStartupString(Array_Node(ID))
+                        Dim Backup As String = DDX.Common.GetWinDir & "\pss\" & ProgName & ".lnk" & Location
+                        My.Computer.FileSystem.MoveFile(Array_Extra(ID), Backup)
+                        MSCFGReg = HKLM & MSConfigStartupPath & Replace(Array_Extra(ID), "\", "^")
+                        My.Computer.Registry.SetValue(MSCFGReg, "command", Array_Command(ID))
+                        My.Computer.Registry.SetValue(MSCFGReg, "item", ProgName)
+                        My.Computer.Registry.SetValue(MSCFGReg, "location", Location)
+                        My.Computer.Registry.SetValue(MSCFGReg, "path", Array_Extra(ID))
+                        My.Computer.Registry.SetValue(MSCFGReg, "backup", Backup)
+                    End If
+                Catch ex As Exception : End Try
+        End Select
+
+        Array_Enabled(ID) = IIf(Item.Checked, 1, 0)
+        SetToggleCaptions(Item.Checked)
+    End Sub
+
+    Private Sub RichListView1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RichListView1.Click
+        ' The enable or disable link is hidden while nothing is selected.
+        If RichListView1.SelectedItems.Count < 1 Then
+            NavBarItem2.Visible = False
+        Else
+            NavBarItem2.Visible = True
+        End If
+    End Sub
+
+    Private Sub RichListView1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles RichListView1.MouseMove
+        If BarCheckItem12.Checked Then
+            Dim ID As Integer
+            Try
+                ID = RichListView1.GetItemAt(e.X, e.Y).Tag
+            Catch ex As Exception
+                Exit Sub
+            End Try
+
+            Dim Hint As String = "Manufacturer: " & Array_Publisher(ID) & vbNewLine & vbNewLine
+            Hint += Array_Description(ID) & vbNewLine & vbNewLine
+            Hint += "Rank: " & Array_Rank(ID) & vbNewLine & vbNewLine
+            Hint += Array_Command(ID) & vbNewLine & vbNewLine
+            If Array_HKEY(ID) = "" Then
+                Hint += Array_Node(ID)
+            Else
+                Hint += Array_HKEY(ID) & "\" & Array_Node(ID)
+            End If
+
+            Try
+                ToolTipController1.ShowHint(Hint, RichListView1.GetItemAt(e.X, e.Y).Text, Cursor.Position)
+            Catch ex As Exception
+                ToolTipController1.HideHint()
+            End Try
+        End If
+    End Sub
+
+    Private Sub RichListView1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles RichListView1.MouseLeave
+        ToolTipController1.HideHint()
+    End Sub
+
+    Private Sub BarCheckItem12_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarCheckItem12.CheckedChanged
+        DDX.Registry.RegIntegerWrite("StartupMgr", "tips", BarCheckItem12.Checked)
+    End Sub
+
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
+        BarButtonItem3_ItemClick(sender, Nothing)
+    End Sub
+
+    Private Sub BarButtonItem19_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem19.ItemClick
+        ' With no focused row, or a launch that fails, nothing happens.
+        Try
+            Dim ID As Integer = RichListView1.FocusedItem.Tag
+            DDX.Common.ShellFile(Array_ProperFilename(ID), Array_Arguments(ID), 1)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub BarButtonItem9_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem9.ItemClick
+        Me.Close()
+    End Sub
+
+    Private Sub BarButtonItem1_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem1.ItemClick, BarButtonItem12.ItemClick, BarButtonItem13.ItemClick
+        DDX.Common.BrowseTo(DDX.Common.Domain(""), "", True)
+    End Sub
+
+    Private Sub ToolBtn_PlaceOrder_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles ToolBtn_PlaceOrder.ItemClick
+        DDX.Common.BrowseTo(DDX.Common.Domain("order"), "", True)
+    End Sub
+
+    Private Sub ToolBtn_RecoverReg_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles ToolBtn_RecoverReg.ItemClick
+        DDX.Common.BrowseTo(DDX.Common.Domain("recover-registration"), "", True)
+    End Sub
+
+    Private Sub BarButtonItem14_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem14.ItemClick
+        ddxMsg.DisplayLocal(My.Application.Info.Title & Chr(13) + Chr(10) & "Version " & My.Application.Info.Version.ToString, "About", 0, DDX.Common.GetFileImage("res_32x32_info"), MessageBoxDefaultButton.Button1, "OK", "OK", "OK")
+    End Sub
+
+    Private Sub BarButtonItem11_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem11.ItemClick, BarButtonItem28.ItemClick
+        ' End stops the program at once when the updater asks for it.
+        If checkupdates.DisplayUpdater(DDX.Registry.RegStringRead("Main", "UpdateCheck", "1")) = checkupdates.KillApp.Yes Then
+            End
+        End If
+    End Sub
+
+    Private Sub ToolBtn_EnterReg_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles ToolBtn_EnterReg.ItemClick
+        Dim RegID As String = InputBox("Enter your registration ID:", "Enter Registration")
+        If RegID = "" Then Exit Sub
+        Dim Serial As String = InputBox("Enter your serial:", "Enter Registration")
+        If Serial = "" Then Exit Sub
+
+        ' register reads both from the settings key; Load shows the new state at the next start.
+        My.Computer.Registry.SetValue(DDX.Common.SevenFixRegistry(True), "soid", RegID)
+        My.Computer.Registry.SetValue(DDX.Common.SevenFixRegistry(True), "sreg", Serial)
+        If register.isREGISTEREDFull() = True Or register.isREGISTEREDFree() = True Then
+            ddxMsg.DisplayLocal("Thank you for registering. The registration takes effect the next time Startup Manager starts.", "Registration Accepted", 0, DDX.Common.GetFileImage("res_32x32_info"), MessageBoxDefaultButton.Button1, "OK", "OK", "OK")
+        Else
+            ddxMsg.DisplayLocal("The registration ID and serial you entered do not match.", "Invalid Registration", 0, DDX.Common.GetFileImage("res_32x32_critical"), MessageBoxDefaultButton.Button1, "OK", "OK", "OK")
+        End If
     End Sub
 End Class

@@ -846,6 +846,7 @@ Partial Class winstartup
         'RichListView1
         '
         Me.RichListView1.CheckBoxes = True
+        Me.RichListView1.ContextMenuStrip = Me.ContextMenuStrip1
         ListViewColumnFormatStyle1.BorderCornerRadius = 1
         BorderCornerShape4.BottomLeft = LidorSystems.IntegralUI.Style.CornerShape.Squared
         BorderCornerShape4.BottomRight = LidorSystems.IntegralUI.Style.CornerShape.Squared
