@@ -310,6 +310,7 @@ Module mod_startupmgr
     Array_Enabled.Clear()
     Array_Extra.Clear()
     Array_Description.Clear()
+    Array_Recommend.Clear()
     Array_ShortFile.Clear()
 
   End Sub

@@ -185,12 +185,14 @@ Namespace LidorSystems.IntegralUI.Lists
         End Sub
     End Class
 
+    ''' <summary>A Windows Forms list view in details view inside, which shows the items.</summary>
     Public Class ListView
-        Inherits System.Windows.Forms.ListView
+        Inherits UserControl
         Implements ISupportInitialize
+        Private ReadOnly Inner As New System.Windows.Forms.ListView With {.View = View.Details, .FullRowSelect = True, .HideSelection = False, .MultiSelect = False, .Dock = DockStyle.Fill}
         Private Adding As Boolean
         Public ReadOnly Property Columns As ListViewColumnCollection
-        Public ReadOnly Property Items As LidorSystems.IntegralUI.Lists.ListViewItemCollection
+        Public ReadOnly Property Items As ListViewItemCollection
         Public ReadOnly Property ContentPanel As New Panel
         Public Property ColumnFormatStyle As Style.ListColumnFormatStyle
         Public Property GroupFormatStyle As Style.ListViewGroupFormatStyle
@@ -203,32 +205,55 @@ Namespace LidorSystems.IntegralUI.Lists
 
         Public Sub New()
             Columns = New ListViewColumnCollection(Me)
-            Items = New LidorSystems.IntegralUI.Lists.ListViewItemCollection(Me)
-            View = System.Windows.Forms.View.Details
-            FullRowSelect = True
-            HideSelection = False
-            MultiSelect = False
+            Items = New ListViewItemCollection(Me)
+            Controls.Add(Inner)
+            AddHandler Inner.ItemChecked, AddressOf InnerItemChecked
+            AddHandler Inner.SelectedIndexChanged, Sub(s, e) If FocusedItem IsNot Nothing Then RaiseEvent AfterSelect(Me, New ObjectEventArgs(FocusedItem))
+            AddHandler Inner.Click, Sub(s, e) OnClick(e)
+            AddHandler Inner.MouseMove, Sub(s, e) OnMouseMove(e)
+            AddHandler Inner.MouseLeave, Sub(s, e) OnMouseLeave(e)
         End Sub
 
-        Friend ReadOnly Property NativeColumns As ColumnHeaderCollection
+        Friend ReadOnly Property NativeColumns As System.Windows.Forms.ListView.ColumnHeaderCollection
             Get
-                Return MyBase.Columns
+                Return Inner.Columns
             End Get
         End Property
         Friend ReadOnly Property NativeItems As System.Windows.Forms.ListView.ListViewItemCollection
             Get
-                Return MyBase.Items
+                Return Inner.Items
             End Get
         End Property
 
-        Public Shadows Property ImageList As ImageList
+        Public Property CheckBoxes As Boolean
             Get
-                Return SmallImageList
+                Return Inner.CheckBoxes
             End Get
-            Set(ByVal value As ImageList)
-                SmallImageList = value
+            Set(ByVal value As Boolean)
+                Inner.CheckBoxes = value
             End Set
         End Property
+        Public Property ImageList As ImageList
+            Get
+                Return Inner.SmallImageList
+            End Get
+            Set(ByVal value As ImageList)
+                Inner.SmallImageList = value
+            End Set
+        End Property
+        Public Property LargeImageList As ImageList
+            Get
+                Return Inner.LargeImageList
+            End Get
+            Set(ByVal value As ImageList)
+                Inner.LargeImageList = value
+            End Set
+        End Property
+
+        Protected Overrides Sub OnContextMenuStripChanged(ByVal e As EventArgs)
+            MyBase.OnContextMenuStripChanged(e)
+            Inner.ContextMenuStrip = ContextMenuStrip
+        End Sub
 
         Friend Sub AddNative(ByVal item As ListViewItem)
             Dim native As New System.Windows.Forms.ListViewItem(item.Text) With {.Tag = item, .ImageIndex = item.ImageIndex}
@@ -239,7 +264,7 @@ Namespace LidorSystems.IntegralUI.Lists
             item.Owner = Me
             item.Native = native
             Adding = True
-            MyBase.Items.Add(native)
+            Inner.Items.Add(native)
             Adding = False
             native.Selected = item.Selected
         End Sub
@@ -248,32 +273,26 @@ Namespace LidorSystems.IntegralUI.Lists
             RaiseEvent AfterCheck(Me, New ObjectEventArgs(item))
         End Sub
 
-        Protected Overrides Sub OnItemChecked(ByVal e As ItemCheckedEventArgs)
-            MyBase.OnItemChecked(e)
+        Private Sub InnerItemChecked(ByVal sender As Object, ByVal e As ItemCheckedEventArgs)
             Dim item As ListViewItem = TryCast(e.Item.Tag, ListViewItem)
             If Not Adding AndAlso item IsNot Nothing AndAlso item.Native Is e.Item Then item.SetCheckedFromList(e.Item.Checked)
         End Sub
 
-        Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
-            MyBase.OnSelectedIndexChanged(e)
-            If FocusedItem IsNot Nothing Then RaiseEvent AfterSelect(Me, New ObjectEventArgs(FocusedItem))
-        End Sub
-
         ''' <summary>The selected item.</summary>
-        Public Shadows ReadOnly Property FocusedItem As ListViewItem
+        Public ReadOnly Property FocusedItem As ListViewItem
             Get
-                Return If(MyBase.SelectedItems.Count > 0, TryCast(MyBase.SelectedItems(0).Tag, ListViewItem), Nothing)
+                Return If(Inner.SelectedItems.Count > 0, TryCast(Inner.SelectedItems(0).Tag, ListViewItem), Nothing)
             End Get
         End Property
 
-        Public Shadows ReadOnly Property SelectedItems As List(Of ListViewItem)
+        Public ReadOnly Property SelectedItems As List(Of ListViewItem)
             Get
-                Return MyBase.SelectedItems.Cast(Of System.Windows.Forms.ListViewItem).Select(Function(n) CType(n.Tag, ListViewItem)).ToList
+                Return Inner.SelectedItems.Cast(Of System.Windows.Forms.ListViewItem).Select(Function(n) CType(n.Tag, ListViewItem)).ToList
             End Get
         End Property
 
-        Public Shadows Function GetItemAt(ByVal x As Integer, ByVal y As Integer) As ListViewItem
-            Dim native = MyBase.GetItemAt(x, y)
+        Public Function GetItemAt(ByVal x As Integer, ByVal y As Integer) As ListViewItem
+            Dim native = Inner.GetItemAt(x, y)
             Return If(native Is Nothing, Nothing, TryCast(native.Tag, ListViewItem))
         End Function
 

@@ -139,4 +139,18 @@ Public Module Host
     Public Function Row(ByVal main As galnodex.winstartup, ByVal name As String) As LidorSystems.IntegralUI.Lists.ListViewItem
         Return main.RichListView1.Items.FirstOrDefault(Function(i) i.Text = name)
     End Function
+
+    ''' <summary>A Run entry disabled the way the program records it, under MSConfig startupreg.</summary>
+    Public Sub AddRecord(ByVal name As String, ByVal command As String, ByVal hkey As String, ByVal key As String)
+        Dim record = "HKEY_LOCAL_MACHINE\" & StartupReg & "\" & name
+        Registry.SetValue(record, "command", command)
+        Registry.SetValue(record, "hkey", hkey)
+        Registry.SetValue(record, "item", name)
+        Registry.SetValue(record, "key", key)
+        Registry.SetValue(record, "inimapping", "0")
+    End Sub
+
+    Public Sub Setting(ByVal name As String, ByVal value As Integer)
+        DDXLibrary.DDX.Registry.RegIntegerWrite("StartupMgr", name, value)
+    End Sub
 End Module

@@ -1,0 +1,81 @@
+Imports Microsoft.Win32
+Imports galnodex
+
+Public Class ListTests
+    <Fact>
+    Public Sub ListsRunValuesDisabledRecordsAndStartupShortcuts()
+        OnUiThread(Sub()
+                       Registry.SetValue("HKEY_CURRENT_USER\" & RunKey, "TestApp", MakeTool("testapp.exe") & " -min")
+                       AddRecord("TestDisabled", MakeTool("testoff.exe"), "HKCU", RunKey)
+                       Dim link = CreateObject("WScript.Shell").CreateShortcut(UserStartup & "\testlink.lnk")
+                       link.TargetPath = MakeTool("testlinked.exe")
+                       link.Save()
+                       WriteDatabase("""testapp"";""galnodex"";""A tool for tests."";""1"";""2""")
+                       Setting("ShowActive", 0)
+
+                       Dim main = OpenMain()
+                       Dim app = Row(main, "TestApp")
+                       Assert.Equal({"galnodex", "Trusted", "C:/Tools/testapp.exe -min"}, {app.SubItems(1).Text, app.SubItems(2).Text, mod_startupmgr.Array_Command(app.Tag)})
+                       Assert.True(app.Checked)
+                       Assert.False(Row(main, "TestDisabled").Checked)
+                       Dim shortcut = main.RichListView1.Items.First(Function(i) mod_startupmgr.Array_Node(i.Tag) = UserStartup)
+                       Assert.True(shortcut.Checked)
+                       Assert.Equal("galnodex", shortcut.SubItems(1).Text)
+                       Assert.Matches("^\d+ out of \d+ Programs starting with Windows$", main.BarStaticItem1.Caption)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ADatabaseLineCountsOnlyWithItsPublisherAndGivesRankAndRecommendation()
+        OnUiThread(Sub()
+                       Registry.SetValue("HKEY_CURRENT_USER\" & RunKey, "TestApp", MakeTool("testapp.exe"))
+                       Registry.SetValue("HKEY_CURRENT_USER\" & RunKey, "TestOther", MakeTool("testother.exe"))
+                       WriteDatabase("""testapp"";""galnodex"";""Known tool."";""0"";""2""",
+                                     """testother"";""someone else"";""Other tool."";""1"";""1""")
+                       Dim main = OpenMain()
+                       Dim app = Row(main, "TestApp").Tag, other = Row(main, "TestOther").Tag
+                       Assert.Equal({"Not Trusted", "Known tool.", "This program does not have to run at startup but has beneficial features."},
+                                    {mod_startupmgr.Array_Rank(app), mod_startupmgr.Array_Description(app), mod_startupmgr.Array_Recommend(app)})
+                       Assert.Equal("Unknown", mod_startupmgr.Array_Rank(other))
+                       Assert.StartsWith("There is no description", mod_startupmgr.Array_Description(other))
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AUserDescriptionReplacesTheDatabaseTextButNotItsRank()
+        OnUiThread(Sub()
+                       Registry.SetValue("HKEY_CURRENT_USER\" & RunKey, "TestApp", MakeTool("testapp.exe"))
+                       Registry.SetValue(DDXLibrary.DDX.Common.SevenFixRegistry(True) & "\StartupMgr\Apps", "testapp.exe|galnodex", {"My own", "words"}, RegistryValueKind.MultiString)
+                       WriteDatabase("""testapp"";""galnodex"";""Database text."";""1"";""0""")
+                       Dim main = OpenMain()
+                       Dim app = Row(main, "TestApp").Tag
+                       Assert.Equal({"My own words", "Trusted"}, {mod_startupmgr.Array_Description(app), mod_startupmgr.Array_Rank(app)})
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ARecordWhoseFileIsMissingIsLeftOut()
+        OnUiThread(Sub()
+                       AddRecord("TestGone", "C:/Tools/gone.exe", "HKCU", RunKey)
+                       AddRecord("TestHere", MakeTool("testhere.exe"), "HKCU", RunKey)
+                       Setting("ShowActive", 0)
+                       Dim main = OpenMain()
+                       Assert.Null(Row(main, "TestGone"))
+                       Assert.NotNull(Row(main, "TestHere"))
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ShowOnlyActiveEntriesHidesDisabledOnesAndIsSaved()
+        OnUiThread(Sub()
+                       AddRecord("TestDisabled", MakeTool("testoff.exe"), "HKCU", RunKey)
+                       Dim main = OpenMain()
+                       Assert.True(main.BarCheckItem11.Checked)
+                       Assert.Null(Row(main, "TestDisabled"))
+                       main.BarCheckItem11.PerformClick()
+                       Assert.False(main.BarCheckItem10.Checked)
+                       Assert.False(Row(main, "TestDisabled").Checked)
+                       Assert.Equal(0, DDXLibrary.DDX.Registry.RegIntegerRead("StartupMgr", "ShowActive", 1))
+                   End Sub)
+    End Sub
+End Class
