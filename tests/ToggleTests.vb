@@ -1,0 +1,107 @@
+Imports System.IO
+Imports Microsoft.Win32
+Imports galnodex
+
+Public Class ToggleTests
+    Private Const RecordRoot As String = "HKEY_LOCAL_MACHINE\" & StartupReg & "\"
+
+    <Fact>
+    Public Sub SelectingAnEntryShowsItInTheSidePanel()
+        OnUiThread(Sub()
+                       Registry.SetValue("HKEY_CURRENT_USER\" & RunKey, "TestApp", MakeTool("testapp.exe") & " -min")
+                       AddRecord("TestDisabled", MakeTool("testoff.exe"), "HKCU", RunKey)
+                       WriteDatabase("""testapp"";""galnodex"";""A tool for tests."";""1"";""2""")
+                       Setting("ShowActive", 0)
+                       Dim main = OpenMain()
+                       Row(main, "TestApp").Selected = True
+                       Assert.Equal({"galnodex", "TestApp", "A tool for tests.", "Trusted Program", "Target: C:/Tools/testapp.exe -min", "Disable Program", "Disable"},
+                                    {main.LabelControl1.Text, main.LabelControl2.Text, main.LabelControl3.Text, main.LabelControl4.Text, main.BarStaticItem2.Caption, main.NavBarItem2.Caption, main.BarButtonItem3.Caption})
+                       Assert.Equal(Cursors.Arrow, main.LabelControl4.Cursor)
+                       Assert.NotNull(main.PictureBox1.Image)
+
+                       Row(main, "TestDisabled").Selected = True
+                       Assert.Equal({"Unknown (Report Program)", "Enable Program", "Enable &Program", "Enable &Program"},
+                                    {main.LabelControl4.Text, main.NavBarItem2.Caption, main.BarButtonItem20.Caption, main.ToolStripMenuItem1.Text})
+                       Assert.Equal(Cursors.Hand, main.LabelControl4.Cursor)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DisablingARunEntryRecordsItAndEnablingRestoresIt()
+        OnUiThread(Sub()
+                       Dim command = MakeTool("testapp.exe") & " -min"
+                       Registry.SetValue("HKEY_CURRENT_USER\" & RunKey, "TestApp", command)
+                       Dim main = OpenMain()
+                       Row(main, "TestApp").Selected = True
+                       main.NavBarItem2.PerformClick(Nothing)
+                       Assert.Null(Registry.GetValue("HKEY_CURRENT_USER\" & RunKey, "TestApp", Nothing))
+                       Assert.Equal({command, "HKCU", "TestApp", RunKey},
+                                    {"command", "hkey", "item", "key"}.Select(Function(n) Registry.GetValue(RecordRoot & "TestApp", n, Nothing)))
+                       Assert.Equal("Enable Program", main.NavBarItem2.Caption)
+
+                       main.BarButtonItem3.PerformClick()
+                       Assert.Equal(command, Registry.GetValue("HKEY_CURRENT_USER\" & RunKey, "TestApp", Nothing))
+                       Assert.False(DDXLibrary.DDX.Registry.IsKey(Registry.LocalMachine, StartupReg & "\TestApp"))
+                       Assert.Equal(1, mod_startupmgr.Array_Enabled(Row(main, "TestApp").Tag))
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnHklmRunOnceEntryGoesBackToItsOwnKey()
+        OnUiThread(Sub()
+                       Dim command = MakeTool("testonce.exe")
+                       Registry.SetValue("HKEY_LOCAL_MACHINE\" & RunOnceKey, "TestOnce", command)
+                       Dim main = OpenMain()
+                       Row(main, "TestOnce").Selected = True
+                       main.ToolStripMenuItem1.PerformClick()
+                       Assert.Equal({"HKLM", RunOnceKey}, {Registry.GetValue(RecordRoot & "TestOnce", "hkey", Nothing), Registry.GetValue(RecordRoot & "TestOnce", "key", Nothing)})
+                       main.BarButtonItem20.PerformClick()
+                       Assert.Equal(command, Registry.GetValue("HKEY_LOCAL_MACHINE\" & RunOnceKey, "TestOnce", Nothing))
+                       Assert.Null(Registry.GetValue("HKEY_CURRENT_USER\" & RunOnceKey, "TestOnce", Nothing))
+                   End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Mono's registry takes no key name holding "/", so the record of a shortcut (named by its Unix
+    ''' path here) and its restore stop at the host; the move to windir\pss runs.
+    ''' </summary>
+    <Fact>
+    Public Sub DisablingAStartupShortcutMovesItToPss()
+        OnUiThread(Sub()
+                       Dim linkPath = Path.Combine(UserStartup, "testlink.lnk")
+                       Dim link = CreateObject("WScript.Shell").CreateShortcut(linkPath)
+                       link.TargetPath = MakeTool("testlinked.exe")
+                       link.Save()
+                       Dim main = OpenMain()
+                       Dim shortcut = main.RichListView1.Items.First(Function(i) mod_startupmgr.Array_Node(i.Tag) = UserStartup)
+                       shortcut.Checked = False
+                       Assert.True(File.Exists(Path.Combine(Environment.GetEnvironmentVariable("windir"), "pss", shortcut.Text & ".lnkStartup")))
+                       Assert.False(File.Exists(linkPath))
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EnablingAnEntryWhoseFileIsMissingAnsweredNoChangesNothing()
+        OnUiThread(Sub()
+                       Dim linkPath = Path.Combine(UserStartup, "testlink.lnk")
+                       Dim link = CreateObject("WScript.Shell").CreateShortcut(linkPath)
+                       link.TargetPath = "C:/Tools/gone.exe"
+                       link.Save()
+                       Dim main = OpenMain()
+                       Dim shortcut = main.RichListView1.Items.First(Function(i) mod_startupmgr.Array_Status(i.Tag) = "Missing")
+                       shortcut.Checked = False
+                       Dim pss = Path.Combine(Environment.GetEnvironmentVariable("windir"), "pss")
+                       Assert.Single(Directory.GetFiles(pss))
+                       Dim asked As Boolean
+                       WhenShown("Missing File", Sub(box)
+                                                     asked = True
+                                                     Press(box, "Cancel")
+                                                 End Sub)
+                       shortcut.Checked = True
+                       Assert.True(asked)
+                       Assert.Single(Directory.GetFiles(pss))
+                       Assert.False(File.Exists(linkPath))
+                       Assert.Equal(0, mod_startupmgr.Array_Enabled(shortcut.Tag))
+                   End Sub)
+    End Sub
+End Class
