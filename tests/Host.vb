@@ -42,7 +42,7 @@ Public Module Host
         For Each hive In {Registry.CurrentUser, Registry.LocalMachine}
             For Each key In {RunKey, RunOnceKey}
                 Using k = hive.CreateSubKey(key)
-                    For Each name In k.GetValueNames.Where(Function(n) n.StartsWith("Test"))
+                    For Each name In k.GetValueNames.Where(Function(n) n.StartsWith("Test") OrElse n = "galnodex")
                         k.DeleteValue(name)
                     Next
                 End Using
@@ -152,5 +152,25 @@ Public Module Host
 
     Public Sub Setting(ByVal name As String, ByVal value As Integer)
         DDXLibrary.DDX.Registry.RegIntegerWrite("StartupMgr", name, value)
+    End Sub
+
+    ''' <summary>A shell script at C:/Tools/name that appends its arguments to C:/Tools/trace.</summary>
+    Public Function MakeTraceScript(ByVal name As String) As String
+        Dim script = Path.Combine(Tools, name)
+        File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo ""$@"" >> """ & Path.Combine(Tools, "trace") & """" & vbLf)
+        Process.Start("chmod", "+x """ & script & """").WaitForExit()
+        Return script
+    End Function
+
+    ''' <summary>What the trace script recorded, once it has.</summary>
+    Public Function Traced() As String
+        Dim file = Path.Combine(Tools, "trace")
+        WaitFor(Function() IO.File.Exists(file) AndAlso IO.File.ReadAllText(file) <> "")
+        Return IO.File.ReadAllText(file).Trim
+    End Function
+
+    ''' <summary>A click on a control as the user makes it.</summary>
+    Public Sub ClickOn(ByVal control As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
     End Sub
 End Module
