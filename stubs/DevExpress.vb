@@ -95,12 +95,14 @@ Namespace DevExpress.Utils
         Public Sub ShowHint(ByVal text As String, ByVal title As String, ByVal location As Point)
             If HintForm Is Nothing OrElse HintForm.IsDisposed Then
                 HintForm = New Form With {.FormBorderStyle = FormBorderStyle.None, .ShowInTaskbar = False, .TopMost = True,
-                    .StartPosition = FormStartPosition.Manual, .BackColor = SystemColors.Info, .AutoSize = True,
-                    .AutoSizeMode = AutoSizeMode.GrowAndShrink, .Padding = New Padding(4)}
-                HintForm.Controls.Add(New Label With {.AutoSize = True, .MaximumSize = New Size(360, 0)})
+                    .StartPosition = FormStartPosition.Manual, .BackColor = SystemColors.Info}
+                HintForm.Controls.Add(New Label With {.Location = New Point(4, 4)})
             End If
+            Dim label = HintForm.Controls(0)
             HintForm.Text = title
-            HintForm.Controls(0).Text = title & vbCrLf & vbCrLf & text
+            label.Text = title & vbCrLf & vbCrLf & text
+            label.Size = label.GetPreferredSize(New Size(360, 0))
+            HintForm.ClientSize = label.Size + New Size(8, 8)
             HintForm.Location = location + New Size(12, 16)
             If Not HintForm.Visible Then HintForm.Show()
         End Sub
