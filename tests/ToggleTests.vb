@@ -104,4 +104,41 @@ Public Class ToggleTests
                        Assert.Equal(0, mod_startupmgr.Array_Enabled(shortcut.Tag))
                    End Sub)
     End Sub
+
+    <Fact>
+    Public Sub TheDisableLinkIsHiddenWhileNothingIsSelected()
+        OnUiThread(Sub()
+                       Registry.SetValue("HKEY_CURRENT_USER\" & RunKey, "TestApp", MakeTool("testapp.exe"))
+                       Dim main = OpenMain()
+                       For Each item In main.RichListView1.Items
+                           item.Selected = False
+                       Next
+                       ClickOn(main.RichListView1)
+                       Assert.False(main.NavBarItem2.Visible)
+                       Row(main, "TestApp").Selected = True
+                       ClickOn(main.RichListView1)
+                       Assert.True(main.NavBarItem2.Visible)
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DescriptionTooltipsShowTheEntryUnderThePointerAndAreSaved()
+        OnUiThread(Sub()
+                       Registry.SetValue("HKEY_CURRENT_USER\" & RunKey, "TestApp", MakeTool("testapp.exe") & " -min")
+                       Dim main = OpenMain()
+                       Dim list = CType(main.RichListView1.Controls(0), ListView)
+                       Dim bounds = list.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "TestApp").Bounds
+                       Dim move = GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                       move.Invoke(main.RichListView1, {New MouseEventArgs(MouseButtons.None, 0, bounds.X + 5, bounds.Y + 5, 0)})
+                       Dim hint = Application.OpenForms.Cast(Of Form).First(Function(f) f.Text = "TestApp")
+                       Assert.True(hint.Visible)
+                       Assert.Contains("Manufacturer: galnodex", hint.Controls(0).Text)
+                       Assert.Contains("HKCU\" & RunKey, hint.Controls(0).Text)
+                       GetType(Control).GetMethod("OnMouseLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.RichListView1, {EventArgs.Empty})
+                       Assert.False(hint.Visible)
+
+                       main.BarCheckItem12.PerformClick()
+                       Assert.Equal(0, DDXLibrary.DDX.Registry.RegIntegerRead("StartupMgr", "tips", 1))
+                   End Sub)
+    End Sub
 End Class
