@@ -468,10 +468,11 @@ Partial Public Class winstartup
                         My.Computer.Registry.SetValue(RunKey, ProgName, My.Computer.Registry.GetValue(MSCFGReg, "command", ""))
                         DDX.Registry.DeleteKey(Microsoft.Win32.Registry.LocalMachine, MSConfigPath & ProgName)
                     Else
-                        MSCFGReg = HKLM & MSConfigStartupPath & Replace(Array_Extra(ID), "\", "^")
+                        Dim Record As String = MSConfigStartupPath & Replace(Array_Extra(ID), "\", "^")
+                        MSCFGReg = HKLM & Record
                         ' The shortcut goes back from its backup before the record is deleted.
                         My.Computer.FileSystem.MoveFile(My.Computer.Registry.GetValue(MSCFGReg, "backup", ""), My.Computer.Registry.GetValue(MSCFGReg, "path", ""))
-                        DDX.Registry.DeleteKey(Microsoft.Win32.Registry.LocalMachine, MSConfigStartupPath & Replace(Array_Extra(ID), "\", "^"))
+                        DDX.Registry.DeleteKey(Microsoft.Win32.Registry.LocalMachine, Record)
                     End If
                 Catch ex As Exception : End Try
             Case False

@@ -126,20 +126,20 @@ Namespace DevExpress.XtraBars
 
         ''' <summary>Makes the strip item that shows this item in a menu (inMenu) or on a bar.</summary>
         Friend Overridable Function CreateLink(ByVal inMenu As Boolean, ByVal isMenuBar As Boolean) As ToolStripItem
-            Dim link As ToolStripItem
-            If inMenu OrElse isMenuBar Then
-                Dim menuItem As New ToolStripMenuItem
-                If inMenu AndAlso ItemShortcut IsNot Nothing Then menuItem.ShortcutKeys = ItemShortcut.Key
-                link = menuItem
-            Else
-                link = New ToolStripButton With {.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText}
-            End If
+            Dim link As ToolStripItem = NewLink(inMenu, isMenuBar)
             If SuperTip IsNot Nothing Then link.ToolTipText = SuperTip.ToString
             If Alignment = BarItemLinkAlignment.Right Then link.Alignment = ToolStripItemAlignment.Right
             AddHandler link.Click, Sub(s, e) PerformClick()
             Links.Add(link)
             UpdateLink(link)
             Return link
+        End Function
+
+        Protected Overridable Function NewLink(ByVal inMenu As Boolean, ByVal isMenuBar As Boolean) As ToolStripItem
+            If Not (inMenu OrElse isMenuBar) Then Return New ToolStripButton With {.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText}
+            Dim menuItem As New ToolStripMenuItem
+            If inMenu AndAlso ItemShortcut IsNot Nothing Then menuItem.ShortcutKeys = ItemShortcut.Key
+            Return menuItem
         End Function
     End Class
 
@@ -183,12 +183,8 @@ Namespace DevExpress.XtraBars
         Public Property Border As DevExpress.XtraEditors.Controls.BorderStyles
         Public Property TextAlignment As StringAlignment
 
-        Friend Overrides Function CreateLink(ByVal inMenu As Boolean, ByVal isMenuBar As Boolean) As ToolStripItem
-            Dim link As New ToolStripStatusLabel
-            If Alignment = BarItemLinkAlignment.Right Then link.Alignment = ToolStripItemAlignment.Right
-            Links.Add(link)
-            UpdateLink(link)
-            Return link
+        Protected Overrides Function NewLink(ByVal inMenu As Boolean, ByVal isMenuBar As Boolean) As ToolStripItem
+            Return New ToolStripStatusLabel
         End Function
     End Class
 

@@ -31,12 +31,7 @@ Public Class HelpTests
     Public Sub AboutShowsTheTitleAndVersion()
         OnUiThread(Sub()
                        Dim main = OpenMain()
-                       Dim text As String = Nothing
-                       WhenShown("About", Sub(box)
-                                              text = String.Join(" ", box.Controls.Cast(Of Control).Select(Function(c) c.Text))
-                                              Press(box, "OK")
-                                          End Sub)
-                       main.BarButtonItem14.PerformClick()
+                       Dim text = MessageAfter("About", Sub() main.BarButtonItem14.PerformClick())
                        Assert.Contains("Version " & My.Application.Info.Version.ToString, text)
                    End Sub)
     End Sub
@@ -45,12 +40,7 @@ Public Class HelpTests
     Public Sub CheckForUpdatesSaysNoServiceIsReachableAndTheProgramGoesOn()
         OnUiThread(Sub()
                        Dim main = OpenMain()
-                       Dim text As String = Nothing
-                       WhenShown("Check for Updates", Sub(box)
-                                                          text = String.Join(" ", box.Controls.Cast(Of Control).Select(Function(c) c.Text))
-                                                          Press(box, "OK")
-                                                      End Sub)
-                       main.BarButtonItem28.PerformClick()
+                       Dim text = MessageAfter("Check for Updates", Sub() main.BarButtonItem28.PerformClick())
                        Assert.Contains("No update service is reachable.", text)
                        Assert.False(main.IsDisposed)
                    End Sub)
@@ -81,4 +71,15 @@ Public Class HelpTests
                        Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Always, main.ToolBtn_RecoverReg.Visibility)
                    End Sub)
     End Sub
+
+    ''' <summary>The text of the message box titled so that click shows, answered with OK.</summary>
+    Private Function MessageAfter(ByVal title As String, ByVal click As Action) As String
+        Dim text As String = Nothing
+        WhenShown(title, Sub(box)
+                             text = String.Join(" ", box.Controls.Cast(Of Control).Select(Function(c) c.Text))
+                             Press(box, "OK")
+                         End Sub)
+        click()
+        Return text
+    End Function
 End Class
