@@ -313,9 +313,9 @@ Partial Public Class winstartup
                         ' other node is a registry Run key path.
                         If InStr(Array_Node(ID), ":") <> 0 Then
                             ' Disabled folder entries are keyed by their full file path with each
-                            ' backslash turned into "^", since a backslash would split the
+                            ' path separator turned into "^", since a separator would split the
                             ' registry key name.
-                            DDX.Registry.DeleteKey(Microsoft.Win32.Registry.LocalMachine, MSConfigStartupPath & "\" & Replace(Array_Extra(ID), "\", "^"))
+                            DDX.Registry.DeleteKey(Microsoft.Win32.Registry.LocalMachine, MSConfigStartupPath & "\" & Replace(Array_Extra(ID), IO.Path.DirectorySeparatorChar, "^"))
                         Else
                             DDX.Registry.DeleteKey(Microsoft.Win32.Registry.LocalMachine, MSConfigPath & "\" & Array_Value(ID))
                         End If
@@ -468,7 +468,7 @@ Partial Public Class winstartup
                         My.Computer.Registry.SetValue(RunKey, ProgName, My.Computer.Registry.GetValue(MSCFGReg, "command", ""))
                         DDX.Registry.DeleteKey(Microsoft.Win32.Registry.LocalMachine, MSConfigPath & ProgName)
                     Else
-                        Dim Record As String = MSConfigStartupPath & Replace(Array_Extra(ID), "\", "^")
+                        Dim Record As String = MSConfigStartupPath & Replace(Array_Extra(ID), IO.Path.DirectorySeparatorChar, "^")
                         MSCFGReg = HKLM & Record
                         ' The shortcut goes back from its backup before the record is deleted.
                         My.Computer.FileSystem.MoveFile(My.Computer.Registry.GetValue(MSCFGReg, "backup", ""), My.Computer.Registry.GetValue(MSCFGReg, "path", ""))
@@ -491,7 +491,7 @@ Partial Public Class winstartup
                         Dim Location As String = ReturnStartupString(Array_Node(ID))
                         Dim Backup As String = DDX.Common.GetWinDir & "\pss\" & ProgName & ".lnk" & Location
                         My.Computer.FileSystem.MoveFile(Array_Extra(ID), Backup)
-                        MSCFGReg = HKLM & MSConfigStartupPath & Replace(Array_Extra(ID), "\", "^")
+                        MSCFGReg = HKLM & MSConfigStartupPath & Replace(Array_Extra(ID), IO.Path.DirectorySeparatorChar, "^")
                         My.Computer.Registry.SetValue(MSCFGReg, "command", Array_Command(ID))
                         My.Computer.Registry.SetValue(MSCFGReg, "item", ProgName)
                         My.Computer.Registry.SetValue(MSCFGReg, "location", Location)

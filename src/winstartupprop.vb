@@ -267,13 +267,13 @@ Public Class winstartupprop
                     If InStr(Array_Node(ArrayID), ":") Then
                         '... to a startup folder
 
-                        DDX.Registry.DeleteKey(Registry.LocalMachine, MSConfigStartupPath & Replace(Array_Extra(ArrayID), "\", "^"))
+                        DDX.Registry.DeleteKey(Registry.LocalMachine, MSConfigStartupPath & Replace(Array_Extra(ArrayID), IO.Path.DirectorySeparatorChar, "^"))
                         '... to a registry location
 
                     Else
                         ' MSConfig backup keys for registry items are named by the value name.
-                        ' Folder items use their full path with "\" turned into "^", so
-                        ' "C:\A\b.lnk" becomes "C:^A^b.lnk".
+                        ' Folder items use their full path with each path separator turned into
+                        ' "^", so "C:\A\b.lnk" becomes "C:^A^b.lnk".
                         DDX.Registry.DeleteKey(Registry.LocalMachine, (MSConfigPath & Array_Value(ArrayID)))
                     End If
 
@@ -290,7 +290,7 @@ Public Class winstartupprop
                     '' Restore the startup registry folder back to the all users folder
 
                     If ImageComboBoxEdit1.SelectedIndex = 0 Or ImageComboBoxEdit1.SelectedIndex = 1 Then
-                        Dim MSCFGReg As String = "HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Shared Tools\MSConfig\startupfolder\" & Replace(AllUserStartup, "\", "^") & "^" & FileName & ".lnk"
+                        Dim MSCFGReg As String = "HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Shared Tools\MSConfig\startupfolder\" & Replace(AllUserStartup, IO.Path.DirectorySeparatorChar, "^") & "^" & FileName & ".lnk"
 
                         My.Computer.Registry.SetValue(MSCFGReg, "command", NewCommand)
                         My.Computer.Registry.SetValue(MSCFGReg, "item", FileName)

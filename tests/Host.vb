@@ -12,6 +12,7 @@ Public Module Host
     Public Const RunKey As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\Run"
     Public Const RunOnceKey As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\RunOnce"
     Public Const StartupReg As String = "SOFTWARE\Microsoft\Shared Tools\MSConfig\startupreg"
+    Public Const StartupFolder As String = "SOFTWARE\Microsoft\Shared Tools\MSConfig\startupfolder"
 
     ''' <summary>Runs the body on a new STA thread with clean settings, an empty database and no test entries.</summary>
     Public Sub OnUiThread(ByVal body As Action)
@@ -53,7 +54,7 @@ Public Module Host
                 k.DeleteSubKeyTree(name)
             Next
         End Using
-        Registry.LocalMachine.DeleteSubKeyTree(StartupReg.Replace("startupreg", "startupfolder"), False)
+        Registry.LocalMachine.DeleteSubKeyTree(StartupFolder, False)
         For Each folder In {UserStartup, CommonStartup, Path.Combine(Environment.GetEnvironmentVariable("windir"), "pss"), Tools}
             If Directory.Exists(folder) Then
                 For Each f In Directory.GetFiles(folder)

@@ -61,22 +61,28 @@ Public Class ToggleTests
                    End Sub)
     End Sub
 
-    ''' <summary>
-    ''' Mono's registry takes no key name holding "/", so the record of a shortcut (named by its Unix
-    ''' path here) and its restore stop at the host; the move to windir\pss runs.
-    ''' </summary>
     <Fact>
-    Public Sub DisablingAStartupShortcutMovesItToPss()
+    Public Sub DisablingAStartupShortcutRecordsItAndEnablingPutsItBack()
         OnUiThread(Sub()
                        Dim linkPath = Path.Combine(UserStartup, "testlink.lnk")
                        Dim link = CreateObject("WScript.Shell").CreateShortcut(linkPath)
                        link.TargetPath = MakeTool("testlinked.exe")
                        link.Save()
+                       Setting("ShowActive", 0)
                        Dim main = OpenMain()
                        Dim shortcut = main.RichListView1.Items.First(Function(i) mod_startupmgr.Array_Node(i.Tag) = UserStartup)
                        shortcut.Checked = False
                        Assert.True(File.Exists(Path.Combine(Environment.GetEnvironmentVariable("windir"), "pss", shortcut.Text & ".lnkStartup")))
                        Assert.False(File.Exists(linkPath))
+                       Dim record = "HKEY_LOCAL_MACHINE\" & StartupFolder & "\" & linkPath.Replace(Path.DirectorySeparatorChar, "^"c)
+                       Assert.Equal({"Startup", linkPath}, {Registry.GetValue(record, "location", Nothing), Registry.GetValue(record, "path", Nothing)})
+
+                       main.BarButtonItem16.PerformClick()
+                       shortcut = main.RichListView1.Items.First(Function(i) mod_startupmgr.Array_Node(i.Tag) = UserStartup)
+                       Assert.False(shortcut.Checked)
+                       shortcut.Checked = True
+                       Assert.True(File.Exists(linkPath))
+                       Assert.Empty(Registry.LocalMachine.OpenSubKey(StartupFolder).GetSubKeyNames)
                    End Sub)
     End Sub
 
