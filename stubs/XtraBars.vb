@@ -301,6 +301,8 @@ Namespace DevExpress.XtraBars
                     strip = New ToolStrip With {.GripStyle = ToolStripGripStyle.Hidden}
                 End If
                 strip.Text = bar.Text
+                ' DevExpress bars draw in the form's font.
+                strip.Font = Form.Font
                 strip.Tag = bar
                 AddLinks(strip.Items, bar.LinksPersistInfo, False, bar Is MainMenu)
                 strip.Dock = If(bar.DockStyle = BarDockStyle.Bottom, DockStyle.Bottom, DockStyle.Top)
