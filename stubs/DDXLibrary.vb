@@ -191,7 +191,7 @@ Namespace DDXLibrary
             Using box As New Form With {.Text = title, .FormBorderStyle = FormBorderStyle.FixedDialog, .MaximizeBox = False, .MinimizeBox = False,
                     .StartPosition = FormStartPosition.CenterParent, .ShowInTaskbar = False, .ClientSize = New Size(420, 150)}
                 box.Controls.Add(New PictureBox With {.Image = image, .Location = New Point(12, 12), .Size = New Size(32, 32)})
-                box.Controls.Add(New Label With {.Text = text, .Location = New Point(56, 12), .Size = New Size(352, 90)})
+                box.Controls.Add(New Label With {.Text = text, .UseMnemonic = False, .Location = New Point(56, 12), .Size = New Size(352, 90)})
                 Dim first As New Button With {.Text = caption1, .DialogResult = DialogResult.Yes, .Location = New Point(244, 114)}
                 box.Controls.Add(first)
                 box.AcceptButton = first

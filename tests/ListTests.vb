@@ -78,4 +78,16 @@ Public Class ListTests
                        Assert.Equal(0, DDXLibrary.DDX.Registry.RegIntegerRead("StartupMgr", "ShowActive", 1))
                    End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AKeyPressedInTheListRunsItsMenuItem()
+        OnUiThread(Sub()
+                       Dim main = OpenMain()
+                       Registry.SetValue("HKEY_CURRENT_USER\" & RunKey, "TestApp", MakeTool("testapp.exe"))
+                       Dim list = CType(main.RichListView1.Controls(0), ListView)
+                       Const KeyDown As Integer = &H100
+                       Assert.True(list.PreProcessMessage(Message.Create(list.Handle, KeyDown, New IntPtr(Keys.F5), IntPtr.Zero)))
+                       Assert.NotNull(Row(main, "TestApp"))
+                   End Sub)
+    End Sub
 End Class
