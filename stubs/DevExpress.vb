@@ -94,9 +94,9 @@ Namespace DevExpress.Utils
 
         Public Sub ShowHint(ByVal text As String, ByVal title As String, ByVal location As Point)
             If HintForm Is Nothing OrElse HintForm.IsDisposed Then
-                HintForm = New Form With {.FormBorderStyle = FormBorderStyle.None, .ShowInTaskbar = False, .TopMost = True,
+                HintForm = New HintWindow With {.FormBorderStyle = FormBorderStyle.None, .ShowInTaskbar = False, .TopMost = True,
                     .StartPosition = FormStartPosition.Manual, .BackColor = SystemColors.Info}
-                HintForm.Controls.Add(New Label With {.Location = New Point(4, 4)})
+                HintForm.Controls.Add(New Label With {.Location = New Point(4, 4), .UseMnemonic = False})
             End If
             Dim label = HintForm.Controls(0)
             HintForm.Text = title
@@ -104,12 +104,30 @@ Namespace DevExpress.Utils
             label.Size = label.GetPreferredSize(New Size(360, 0))
             HintForm.ClientSize = label.Size + New Size(8, 8)
             HintForm.Location = location + New Size(12, 16)
-            If Not HintForm.Visible Then HintForm.Show()
+            If Not HintForm.Visible Then
+                ' Mono hands the keyboard to a window it shows: it goes back to the control that had it.
+                Dim focused = Form.ActiveForm?.ActiveControl
+                HintForm.Show()
+                focused?.Focus()
+            End If
         End Sub
 
         Public Sub HideHint()
             If HintForm IsNot Nothing Then HintForm.Hide()
         End Sub
+
+        ''' <summary>A pop-up window, which no window manager gives the keyboard.</summary>
+        Private Class HintWindow
+            Inherits Form
+            Private Const WS_POPUP As Integer = &H80000000
+            Protected Overrides ReadOnly Property CreateParams As CreateParams
+                Get
+                    Dim params = MyBase.CreateParams
+                    params.Style = params.Style Or WS_POPUP
+                    Return params
+                End Get
+            End Property
+        End Class
     End Class
 
     Public Class AppearanceOptions
