@@ -81,6 +81,15 @@ Public Module Host
         Return "C:/Tools/" & name
     End Function
 
+    ''' <summary>A shortcut testlink.lnk in the user's Startup folder that starts the target; returns its path.</summary>
+    Public Function MakeShortcut(ByVal target As String) As String
+        Dim linkPath = Path.Combine(UserStartup, "testlink.lnk")
+        Dim link = CreateObject("WScript.Shell").CreateShortcut(linkPath)
+        link.TargetPath = target
+        link.Save()
+        Return linkPath
+    End Function
+
     ''' <summary>The encrypted startup database, at both places the program reads it: lines of quoted fields.</summary>
     Public Sub WriteDatabase(ParamArray lines As String())
         Dim key = DDXLibrary.DDX.Common.SevenFixRegistry(True)

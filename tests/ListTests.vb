@@ -7,9 +7,7 @@ Public Class ListTests
         OnUiThread(Sub()
                        Registry.SetValue("HKEY_CURRENT_USER\" & RunKey, "TestApp", MakeTool("testapp.exe") & " -min")
                        AddRecord("TestDisabled", MakeTool("testoff.exe"), "HKCU", RunKey)
-                       Dim link = CreateObject("WScript.Shell").CreateShortcut(UserStartup & "\testlink.lnk")
-                       link.TargetPath = MakeTool("testlinked.exe")
-                       link.Save()
+                       MakeShortcut(MakeTool("testlinked.exe"))
                        WriteDatabase("""testapp"";""galnodex"";""A tool for tests."";""1"";""2""")
                        Setting("ShowActive", 0)
 

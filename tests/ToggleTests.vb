@@ -64,10 +64,7 @@ Public Class ToggleTests
     <Fact>
     Public Sub DisablingAStartupShortcutRecordsItAndEnablingPutsItBack()
         OnUiThread(Sub()
-                       Dim linkPath = Path.Combine(UserStartup, "testlink.lnk")
-                       Dim link = CreateObject("WScript.Shell").CreateShortcut(linkPath)
-                       link.TargetPath = MakeTool("testlinked.exe")
-                       link.Save()
+                       Dim linkPath = MakeShortcut(MakeTool("testlinked.exe"))
                        Setting("ShowActive", 0)
                        Dim main = OpenMain()
                        Dim shortcut = main.RichListView1.Items.First(Function(i) mod_startupmgr.Array_Node(i.Tag) = UserStartup)
@@ -89,10 +86,7 @@ Public Class ToggleTests
     <Fact>
     Public Sub EnablingAnEntryWhoseFileIsMissingAnsweredNoChangesNothing()
         OnUiThread(Sub()
-                       Dim linkPath = Path.Combine(UserStartup, "testlink.lnk")
-                       Dim link = CreateObject("WScript.Shell").CreateShortcut(linkPath)
-                       link.TargetPath = "C:/Tools/gone.exe"
-                       link.Save()
+                       Dim linkPath = MakeShortcut("C:/Tools/gone.exe")
                        Dim main = OpenMain()
                        Dim shortcut = main.RichListView1.Items.First(Function(i) mod_startupmgr.Array_Status(i.Tag) = "Missing")
                        shortcut.Checked = False
