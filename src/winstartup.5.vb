@@ -374,6 +374,9 @@ Partial Public Class winstartup
         ' list.
         BarCheckItem11.Checked = BarCheckItem10.Checked
         PopulateStartupListview()
+        ' Left as RefreshAll leaves a list: the first row selected and the count set.
+        If RichListView1.Items.Count > 0 Then RichListView1.Items(0).Selected = True
+        BarStaticItem1.Caption = CountCheckedItems(True, RichListView1) & " out of " & RichListView1.Items.Count & " Programs starting with Windows"
     End Sub
 
     Private Sub BarCheckItem11_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarCheckItem11.CheckedChanged

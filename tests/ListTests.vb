@@ -66,6 +66,7 @@ Public Class ListTests
     <Fact>
     Public Sub ShowOnlyActiveEntriesHidesDisabledOnesAndIsSaved()
         OnUiThread(Sub()
+                       Registry.SetValue("HKEY_CURRENT_USER\" & RunKey, "TestApp", MakeTool("testapp.exe"))
                        AddRecord("TestDisabled", MakeTool("testoff.exe"), "HKCU", RunKey)
                        Dim main = OpenMain()
                        Assert.True(main.BarCheckItem11.Checked)
@@ -73,6 +74,9 @@ Public Class ListTests
                        main.BarCheckItem11.PerformClick()
                        Assert.False(main.BarCheckItem10.Checked)
                        Assert.False(Row(main, "TestDisabled").Checked)
+                       ' The switched list is left as a refresh leaves it: first row selected, count of its rows.
+                       Assert.Same(main.RichListView1.Items(0), main.RichListView1.FocusedItem)
+                       Assert.Equal(main.RichListView1.Items.Count - 1 & " out of " & main.RichListView1.Items.Count & " Programs starting with Windows", main.BarStaticItem1.Caption)
                        Assert.Equal(0, DDXLibrary.DDX.Registry.RegIntegerRead("StartupMgr", "ShowActive", 1))
                    End Sub)
     End Sub
