@@ -7,6 +7,8 @@ Partial Public Class MainForm
     Inherits DevExpress.XtraEditors.XtraForm
 
     Private Sub NavBarEvent1(ByVal sender As System.Object, ByVal e As DevExpress.XtraNavBar.NavBarLinkEventArgs) Handles SecondNavItem.LinkClicked
+        ' With no focused row there is nothing to switch.
+        If ResultsList.FocusedItem Is Nothing Then Exit Sub
         Select Case CType(SecondNavItem, DevExpress.XtraNavBar.NavElement).Caption
             Case StringTable.DisableText
                 ResultsList.FocusedItem.Checked = False
@@ -100,7 +102,7 @@ Partial Public Class MainForm
                                 Case 1
                                     Select Case frmNewEdit.ComboStartKey.SelectedIndex
                                         Case 0
-                                            SystemFileHelpers.CreateShortcut(SystemFileHelpers.UserRegistrySetting, SDirectory & StringTable.UserTargetSeparator & FileName, SDirectory & StringTable.UserIconSeparator & FileName, Arguments)
+                                            SystemFileHelpers.CreateShortcut(SystemFileHelpers.UserRegistrySetting & StringTable.ShortcutPathSeparator & ValName & StringTable.ShortcutExtension, SDirectory & StringTable.UserTargetSeparator & FileName, SDirectory & StringTable.UserIconSeparator & FileName, Arguments)
                                         Case 1
                                             My.Computer.Registry.SetValue(StringTable.CurrentUserRunKey & SystemFileHelpers.InstallSubfolder, ValName, frmNewEdit.TxtvKey.Text)
                                         Case 2
@@ -226,7 +228,8 @@ Partial Public Class MainForm
         HoverLabel.Font = New System.Drawing.Font(StringTable.EnterFontName, 8.0!, System.Drawing.FontStyle.Regular)
     End Sub
     Private Sub NavBarEvent10(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NAVB_GroupControl.MouseMove
-        HoverLabel.Font = New System.Drawing.Font(StringTable.MoveFontName, 8.0!, System.Drawing.FontStyle.Regular)
+        ' A new font only where an underline is left, not on every move.
+        If HoverLabel.Font.Underline Then HoverLabel.Font = New System.Drawing.Font(StringTable.MoveFontName, 8.0!, System.Drawing.FontStyle.Regular)
     End Sub
 
     Private Sub ICONS_CACHE_Click(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
@@ -331,6 +334,7 @@ Partial Public Class MainForm
 
     Private Sub REGEDIT_LOAD_Click(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Dim WhichLengType As String = SecondNavItem.Caption
+        If ResultsList.FocusedItem Is Nothing Then Exit Sub
         Select Case WhichLengType
             Case Is = StringTable.MenuDisableText
                 ResultsList.FocusedItem.Checked = False

@@ -250,7 +250,7 @@ Partial Public Class MainForm
             End Select
             If strContents.Object.Checked = True Then
                 SecondNavItem.Caption = cnsSButtonPresetOnResume
-                DisableToolStripMenuItem.Caption = cnsSButtonPresetOffResume
+                DisableToolStripMenuItem.Caption = cnsSButtonPresetOnResume
                 tbiStartup.Caption = cnsSButtonPresetOnResume
                 StartupToolStripMenuItem.Text = cnsSButtonPresetOnResume
                 SecondNavItem.SmallImage = ImageResources.btn_Enable_16x16
@@ -259,7 +259,7 @@ Partial Public Class MainForm
                 StartupToolStripMenuItem.Image = ImageResources.btn_Enable_16x16
             Else
                 SecondNavItem.Caption = cnsSButtonPresetOffResume
-                DisableToolStripMenuItem.Caption = cnsSButtonPresetOnResume
+                DisableToolStripMenuItem.Caption = cnsSButtonPresetOffResume
                 tbiStartup.Caption = cnsSButtonPresetOffResume
                 StartupToolStripMenuItem.Text = cnsSButtonPresetOffResume
                 SecondNavItem.SmallImage = ImageResources.btn_Disable_16x16

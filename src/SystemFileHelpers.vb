@@ -319,9 +319,9 @@ getfileinfo_found:
     ''' </summary>
     Public Function ResolveFilePath(ByVal ToData As String) As String
         ToData = Replace(ToData, """", "")
-        If UCase(Left(ToData, 3)) <> DDXLibrary.DDX.Common.SystemDrive Then
-            ' Drops everything before the first occurrence of the system drive. The text must
-            ' contain it, or Mid gets 0 and throws.
+        If UCase(Left(ToData, 3)) <> DDXLibrary.DDX.Common.SystemDrive AndAlso InStr(UCase(ToData), DDXLibrary.DDX.Common.SystemDrive) <> 0 Then
+            ' Drops everything before the first occurrence of the system drive. A command on
+            ' another drive is kept whole.
             ToData = Mid(ToData, InStr(UCase(ToData), DDXLibrary.DDX.Common.SystemDrive))
         End If
 
@@ -342,10 +342,10 @@ getfileinfo_found:
                 Exit Do
             End If
             Dim Folder As String = Left(abcde, InStr(abcde, "\") - 1)
-            ' The trimmed text always starts with the drive, so this branch seeds CheckFolder
-            ' before any other segment uses it.
-            If UCase(Folder) = Left(DDXLibrary.DDX.Common.SystemDrive, 2) Then
-                CheckFolder = Left(DDXLibrary.DDX.Common.SystemDrive, 2)
+            ' The trimmed text starts with its drive, so this branch seeds CheckFolder before any
+            ' other segment uses it.
+            If Folder Like "[A-Za-z]:" Then
+                CheckFolder = Folder
 
                 CheckFolder = UCase(CheckFolder)
                 abcde = Mid(abcde, Len(Folder) + 2)
@@ -459,7 +459,7 @@ getfileinfo_found:
                 ElseIf InStr(ToData, " ") <> 0 Then
                     ToData = Left(ToData, InStr(ToData, " ") - 1)
                     If AddWinDir Then
-                        ExtractPathSection = DDXLibrary.DDX.Common.GetWinDir & "\system32\" & ToData
+                        ExtractPathSection = ToData
                     End If
                 End If
             Case 1
@@ -472,8 +472,9 @@ getfileinfo_found:
                 ' Keeps text from the drive letter on. With no ":" here, Mid gets -1 and throws.
                 ToData = Mid(ToData, InStr(ToData, ":") - 1)
                 ' For "C:\Dir\app.exe /s", sLeft is "C:\Dir\", extension becomes "app." and Ext
-                ' starts as "exe /s".
-                Dim sLeft As String = Left(ToData, InStrRev(ToData, "\"))
+                ' starts as "exe /s". sLeft ends at the last backslash before the extension, so one
+                ' in the arguments is not taken for the folder.
+                Dim sLeft As String = Left(ToData, InStrRev(Text.RegularExpressions.Regex.Match(ToData, "^.*?\.[^\\ ,]+(?=[ ,]|$)|^.*").Value, "\"))
                 Dim extension As String = Mid(ToData, CInt(InStr(ToData, sLeft) + Len(sLeft)))
                 Dim Ext As String = Mid(extension, CInt(InStr(extension, ".") + 1))
                 extension = Left(extension, CInt(InStr(extension, Ext) - 1))
@@ -583,7 +584,7 @@ getfileinfo_found:
                     End If
                 End If
                 ToData = Mid(ToData, InStr(ToData, ":") - 1)
-                Dim sLeft As String = Left(ToData, InStrRev(ToData, "\"))
+                Dim sLeft As String = Left(ToData, InStrRev(Text.RegularExpressions.Regex.Match(ToData, "^.*?\.[^\\ ,]+(?=[ ,]|$)|^.*").Value, "\"))
                 ExtractPathSection = sLeft
 
             Case 3
@@ -597,9 +598,10 @@ getfileinfo_found:
 
                 Dim sLeft As String = Left(ToData, InStrRev(ToData, "\"))
                 Dim extension As String = Mid(ToData, CInt(InStr(ToData, sLeft) + Len(sLeft)))
-                ' Uses the last dot, and the -2 drops the dot, so "app.tar.gz" gives "app.tar".
+                ' Uses the last dot, and the -2 drops the dot, so "app.tar.gz" gives "app.tar". A name
+                ' without a dot is returned as it is.
                 Dim Ext As String = Mid(extension, CInt(InStrRev(extension, ".") + 1))
-                ExtractPathSection = Left(extension, CInt(InStr(extension, Ext) - 2))
+                ExtractPathSection = If(InStrRev(extension, ".") = 0, extension, Left(extension, CInt(InStr(extension, Ext) - 2)))
             Case 4
                 If InStr(ToData, ":") <> 0 Then
 
@@ -645,9 +647,8 @@ getfileinfo_found:
                     ToData = Mid(ToData, InStr(ToData, " ") + 1)
                 Else
 
-                    ' With neither a comma nor a space, InStr gives 0 and the whole string is
-                    ' returned.
-                    ToData = Mid(ToData, InStr(ToData, " ") + 1)
+                    ' With neither a comma nor a space there are no arguments.
+                    ToData = ""
                 End If
                 ExtractPathSection = ToData
             Case 8

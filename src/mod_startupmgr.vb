@@ -316,8 +316,8 @@ Module mod_startupmgr
   End Sub
 
   ''' <summary>
-  ''' Walks the path one backslash-separated segment at a time from the system drive and returns the
-  ''' first segment that is an existing file. A segment with a character invalid in names, or a last
+  ''' Walks the path one backslash-separated segment at a time from its drive and returns the first
+  ''' segment that is an existing file. A segment with a character invalid in names, or a last
   ''' piece with no backslash, switches to growing the name one character at a time.
   ''' </summary>
   Function GetPathFromString(ByVal ToData As String) As String
@@ -332,8 +332,9 @@ Module mod_startupmgr
 
     ToData = Replace(ToData, Chr(34), "")
 
-    ' Drops any text before the system drive, such as a leading program name.
-    If UCase(Left(ToData, 3)) <> SystemDrive() Then
+    ' Drops any text before the system drive, such as a leading program name. A command on
+    ' another drive is kept whole.
+    If UCase(Left(ToData, 3)) <> SystemDrive() AndAlso InStr(UCase(ToData), SystemDrive) <> 0 Then
       ToData = Mid(ToData, InStr(UCase(ToData), SystemDrive))
     End If
     TempData2 = ToData
@@ -344,8 +345,8 @@ Module mod_startupmgr
         Exit Do
       End If
       TempData = Left(TempData2, InStr(TempData2, "\") - 1)
-      If UCase(TempData) = Left(SystemDrive, 2) Then
-        TempDir = UCase(Left(SystemDrive, 2))
+      If TempData Like "[A-Za-z]:" Then
+        TempDir = UCase(TempData)
         TempData2 = Mid(TempData2, Len(TempData) + 2)
       Else
         My.Computer.FileSystem.DirectoryExists(TempDir + "\" + TempData)
@@ -439,7 +440,7 @@ Module mod_startupmgr
         ElseIf InStr(ToData, " ") <> 0 Then
           ToData = Left(ToData, InStr(ToData, " ") - 1)
           If AddWinDir Then
-            Return GetWinDir() & "\system32\" & ToData
+            Return ToData
           End If
         End If
       Case 1
@@ -451,7 +452,9 @@ Module mod_startupmgr
         ' Starting one character before the colon keeps the drive letter and drops earlier text,
         ' so "run C:\a\b.exe -x" becomes "C:\a\b.exe -x".
         ToData = Mid(ToData, InStr(ToData, ":") - 1)
-        TempFolder = Left(ToData, InStrRev(ToData, "\"))
+        ' The folder ends at the last backslash before the file's extension, so one in the
+        ' arguments ("C:\a\b.exe /log C:\c\d.txt") is not taken for it.
+        TempFolder = Left(ToData, InStrRev(Text.RegularExpressions.Regex.Match(ToData, "^.*?\.[^\\ ,]+(?=[ ,]|$)|^.*").Value, "\"))
         TempData = Mid(ToData, InStr(ToData, TempFolder) + Len(TempFolder))
         ' For "b.exe -x", TempExt is "exe -x" and TempData becomes "b.". The cuts below trim
         ' TempExt to "exe", giving "C:\a\b.exe".
@@ -516,7 +519,7 @@ Module mod_startupmgr
           End If
         End If
         ToData = Mid(ToData, InStr(ToData, ":") - 1)
-        TempFolder = Left(ToData, InStrRev(ToData, "\"))
+        TempFolder = Left(ToData, InStrRev(Text.RegularExpressions.Regex.Match(ToData, "^.*?\.[^\\ ,]+(?=[ ,]|$)|^.*").Value, "\"))
         Return TempFolder
       Case 3
         If InStr(ToData, ":") <> 0 Then
@@ -526,6 +529,8 @@ Module mod_startupmgr
         End If
         TempFolder = Left(ToData, InStrRev(ToData, "\"))
         TempData = Mid(ToData, InStr(ToData, TempFolder) + Len(TempFolder))
+        ' A name without an extension is returned as it is.
+        If InStrRev(TempData, ".") = 0 Then Return TempData
         TempExt = Mid(TempData, InStrRev(TempData, ".") + 1)
         ' The -2 also drops the dot, so "b.exe" returns "b".
         Return Left(TempData, InStr(TempData, TempExt) - 2)
@@ -561,7 +566,7 @@ Module mod_startupmgr
         ElseIf InStr(ToData, " ") <> 0 Then
           Return Mid(ToData, InStr(ToData, " ") + 1)
         Else
-          Return Mid(ToData, InStr(ToData, " ") + 1)
+          Return ""
         End If
       Case 8
         Dim TempData2 As String = ToData

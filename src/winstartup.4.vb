@@ -400,13 +400,13 @@ Partial Public Class winstartup
             ' Only these four rank texts get an image; any other rank shows as plain text.
             Select Case Array_Rank(i)
                 Case "Trusted"
-                    lvmanagerSubItem.Content = "<div><img src=""F:\XPRepairPro5_x64\XPRepairPro5_x64\Compiled\img\res_16x16_exists.png""></img>" & lvmanagerSubItem.Text & "</div>"
+                    lvmanagerSubItem.Content = "<div><img src=""" & DDXLibrary.DDX.Common.AppPath() & "img\res_16x16_exists.png""></img>" & lvmanagerSubItem.Text & "</div>"
                 Case "Not Trusted"
-                    lvmanagerSubItem.Content = "<div><img src=""F:\XPRepairPro5_x64\XPRepairPro5_x64\Compiled\img\res_16x16_dont.png""></img>" & lvmanagerSubItem.Text & "</div>"
+                    lvmanagerSubItem.Content = "<div><img src=""" & DDXLibrary.DDX.Common.AppPath() & "img\res_16x16_dont.png""></img>" & lvmanagerSubItem.Text & "</div>"
                 Case "User Trusted"
-                    lvmanagerSubItem.Content = "<div><img src=""F:\XPRepairPro5_x64\XPRepairPro5_x64\Compiled\img\res_16x16_usertrust.png""></img>" & lvmanagerSubItem.Text & "</div>"
+                    lvmanagerSubItem.Content = "<div><img src=""" & DDXLibrary.DDX.Common.AppPath() & "img\res_16x16_usertrust.png""></img>" & lvmanagerSubItem.Text & "</div>"
                 Case "Unknown"
-                    lvmanagerSubItem.Content = "<div><img src=""F:\XPRepairPro5_x64\XPRepairPro5_x64\Compiled\img\res_16x16_dont.png""></img>" & lvmanagerSubItem.Text & "</div>"
+                    lvmanagerSubItem.Content = "<div><img src=""" & DDXLibrary.DDX.Common.AppPath() & "img\res_16x16_dont.png""></img>" & lvmanagerSubItem.Text & "</div>"
             End Select
 
 
@@ -543,9 +543,10 @@ Partial Public Class winstartup
         End If
 
         If My.Computer.FileSystem.FileExists(DDXLibrary.DDX.Common.AppPath() & "xprpdb.dat") = False Then
-            Dim locateFrm As MsgBoxResult = MsgBox("The Startup Management dtabase could not be found.  Press Yes to download this file through the XP Repair Pro Updater, or No to continue anyways.", MsgBoxStyle.Information, "Database Missing")
+            Dim locateFrm As MsgBoxResult = MsgBox("The Startup Management dtabase could not be found.  Press Yes to download this file through the XP Repair Pro Updater, or No to continue anyways.", MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Database Missing")
             Select Case locateFrm
                 Case MsgBoxResult.Yes
+                    BarButtonItem11_ItemClick(BarButtonItem11, Nothing)
                 Case MsgBoxResult.No
 
             End Select

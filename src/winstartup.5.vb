@@ -32,6 +32,8 @@ Partial Public Class winstartup
 
 
     Private Sub NavBarItem2_LinkClicked(ByVal sender As Object, ByVal e As DevExpress.XtraNavBar.NavBarLinkEventArgs) Handles NavBarItem2.LinkClicked
+        ' With no focused row there is nothing to switch.
+        If RichListView1.FocusedItem Is Nothing Then Exit Sub
         ' The action follows the caption text, so it must match these strings exactly.
         Select Case NavBarItem2.Caption
             Case "Disable Program"
@@ -267,7 +269,8 @@ Partial Public Class winstartup
     End Sub
 
     Private Sub NavBarGroupControlContainer2_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NavBarGroupControlContainer2.MouseMove
-        LabelControl4.Font = New Font("Tahoma", 8, FontStyle.Regular)
+        ' A new font only where an underline is left, not on every move.
+        If LabelControl4.Font.Underline Then LabelControl4.Font = New Font("Tahoma", 8, FontStyle.Regular)
     End Sub
 
     Private Sub BarCheckItem1_CheckedChanged(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarCheckItem1.CheckedChanged
@@ -301,8 +304,8 @@ Partial Public Class winstartup
             Exit Sub
         End Try
         Try
-            ' Button2 (Cancel) is the default, so deleting needs an explicit choice; any failure
-            ' below is swallowed and the list is not refreshed.
+            ' Button2 (Cancel) is the default, so deleting needs an explicit choice; a failure below
+            ' is shown and the list is refreshed to what is left.
             Dim Result As DialogResult = ddxMsg.DisplayLocal(Array_Value(ID) & Chr(13) + Chr(10) & Chr(13) + Chr(10) & "Are you sure you want to delete this startup entry?" & Chr(13) + Chr(10) & Chr(13) + Chr(10) & "Note:  If you uncheck an item, it will not start with Windows but will remain available to re-enable it later.", "Confirm Delete", 1, DDX.Common.GetFileImage("res_32x32_info"), MessageBoxDefaultButton.Button2, "Delete", "Cancel", "OK")
             If Result = Windows.Forms.DialogResult.Yes Then
                 ' Unchecked items are disabled entries kept under the MSConfig keys in HKLM, so
@@ -332,6 +335,8 @@ Partial Public Class winstartup
                 RefreshAll()
             End If
         Catch ex As Exception
+            ddxMsg.DisplayLocal("The startup entry could not be deleted." & Chr(13) + Chr(10) & Chr(13) + Chr(10) & ex.Message, "Delete Failed", 0, DDX.Common.GetFileImage("res_32x32_critical"), MessageBoxDefaultButton.Button1, "OK", "OK", "OK")
+            RefreshAll()
         End Try
     End Sub
 
@@ -360,6 +365,7 @@ Partial Public Class winstartup
     End Function
 
     Private Sub BarButtonItem3_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem3.ItemClick, BarButtonItem20.ItemClick
+        If RichListView1.FocusedItem Is Nothing Then Exit Sub
         Select Case NavBarItem2.Caption
             Case "Disable Program"
                 RichListView1.FocusedItem.Checked = False

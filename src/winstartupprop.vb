@@ -224,7 +224,7 @@ Public Class winstartupprop
             ' entry is a shortcut file. Otherwise it is a registry value.
             Case True
                 ' The old entry is deleted before the new one is written. An exception at any step
-                ' skips the rest without a message, and the deletion stays done.
+                ' skips the rest: the old entry is put back where it is gone, and the user is told.
                 Try
                     If InStr(Array_Node(ArrayID), ":") Then
                         My.Computer.FileSystem.DeleteFile(Array_Extra(ArrayID))
@@ -249,7 +249,16 @@ Public Class winstartupprop
                     ElseIf ImageComboBoxEdit1.SelectedIndex = 5 Then
                         My.Computer.Registry.SetValue(HKCU & RunOnce, Array_Value(ArrayID), NewCommand)
                     End If
-                Catch ex As Exception : End Try
+                Catch ex As Exception
+                    Dim OldKey As String = DDX.Registry.ConvertHive(Array_HKEY(ArrayID)).Name & "\" & Array_Node(ArrayID)
+                    If InStr(Array_Node(ArrayID), ":") Then
+                        If Not My.Computer.FileSystem.FileExists(Array_Extra(ArrayID)) Then BuildShortcut(Array_Extra(ArrayID), Array_ProperFilename(ArrayID), Array_ProperFilename(ArrayID), Array_Arguments(ArrayID))
+                    ElseIf My.Computer.Registry.GetValue(OldKey, Array_Value(ArrayID), Nothing) Is Nothing Then
+                        My.Computer.Registry.SetValue(OldKey, Array_Value(ArrayID), Array_Command(ArrayID))
+                    End If
+                    ddxMsg.DisplayLocal("The startup entry could not be saved." & Chr(13) + Chr(10) & Chr(13) + Chr(10) & ex.Message, "Save Failed", ddxMsg.DDXButtons.OK, DDX.Common.GetFileImage("res_32x32_critical"), MessageBoxDefaultButton.Button1, "OK", "OK", "OK")
+                    Exit Sub
+                End Try
 
             Case False
 
@@ -261,45 +270,30 @@ Public Class winstartupprop
 
                 Try
 
-                    ' First check to see if the data belongs to a startup folder item in MSConfig, or
-                    ' in the Startup Manager, and enable or create it in the proper location:
+                    ' First write the backup data for the proper location, then drop the data that
+                    ' belonged to a startup folder item in MSConfig, or in the Startup Manager.
 
-                    If InStr(Array_Node(ArrayID), ":") Then
-                        '... to a startup folder
-
-                        DDX.Registry.DeleteKey(Registry.LocalMachine, MSConfigStartupPath & Replace(Array_Extra(ArrayID), IO.Path.DirectorySeparatorChar, "^"))
-                        '... to a registry location
-
-                    Else
-                        ' MSConfig backup keys for registry items are named by the value name.
-                        ' Folder items use their full path with each path separator turned into
-                        ' "^", so "C:\A\b.lnk" becomes "C:^A^b.lnk".
-                        DDX.Registry.DeleteKey(Registry.LocalMachine, (MSConfigPath & Array_Value(ArrayID)))
-                    End If
-
-                    ' RegLoc stays Nothing for indexes 2 to 5. It is read only in the folder
-                    ' branch below.
+                    ' RegLoc and StartupDir stay Nothing for indexes 2 to 5. They are read only in
+                    ' the folder branch below.
                     Dim RegLoc As String
+                    Dim StartupDir As String
+                    Dim MSCFGReg As String
 
                     If ImageComboBoxEdit1.SelectedIndex = 0 Then
                         RegLoc = "Common Startup"
+                        StartupDir = AllUserStartup
                     ElseIf ImageComboBoxEdit1.SelectedIndex = 1 Then
                         RegLoc = "Startup"
+                        StartupDir = LocalUserStartup
                     End If
 
-                    '' Restore the startup registry folder back to the all users folder
+                    '' Restore the startup registry folder back to the chosen users folder
 
                     If ImageComboBoxEdit1.SelectedIndex = 0 Or ImageComboBoxEdit1.SelectedIndex = 1 Then
-                        Dim MSCFGReg As String = "HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Shared Tools\MSConfig\startupfolder\" & Replace(AllUserStartup, IO.Path.DirectorySeparatorChar, "^") & "^" & FileName & ".lnk"
+                        MSCFGReg = "HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Shared Tools\MSConfig\startupfolder\" & Replace(StartupDir, IO.Path.DirectorySeparatorChar, "^") & "^" & FileName & ".lnk"
 
-                        My.Computer.Registry.SetValue(MSCFGReg, "command", NewCommand)
-                        My.Computer.Registry.SetValue(MSCFGReg, "item", FileName)
-                        My.Computer.Registry.SetValue(MSCFGReg, "location", RegLoc)
-                        My.Computer.Registry.SetValue(MSCFGReg, "path", AllUserStartup & "\" & FileName & ".lnk")
-                        ' The backup file name is the shortcut name with RegLoc appended, for
-                        ' example "app.lnkCommon Startup".
-                        My.Computer.Registry.SetValue(MSCFGReg, "backup", DDX.Common.GetWinDir & "\pss\" & FileName & ".lnk" & RegLoc)
-
+                        ' The backup shortcut comes first, so no record is written for one that can't be
+                        ' made.
                         BuildShortcut(DDX.Common.GetWinDir & "\pss\" & FileName & ".lnk", Dir & "\" & File, Dir & "\" & File, Args)
 
                         Try
@@ -312,6 +306,15 @@ Public Class winstartupprop
                             Application.DoEvents()
                             My.Computer.FileSystem.RenameFile(DDX.Common.GetWinDir & "\pss\" & FileName & ".lnk", FileName & ".lnk" & RegLoc)
                         End Try
+
+                        My.Computer.Registry.SetValue(MSCFGReg, "command", NewCommand)
+                        My.Computer.Registry.SetValue(MSCFGReg, "item", FileName)
+                        My.Computer.Registry.SetValue(MSCFGReg, "location", RegLoc)
+                        ' Joined with the path separator, so the key above is this path with "^".
+                        My.Computer.Registry.SetValue(MSCFGReg, "path", StartupDir & IO.Path.DirectorySeparatorChar & FileName & ".lnk")
+                        ' The backup file name is the shortcut name with RegLoc appended, for
+                        ' example "app.lnkCommon Startup".
+                        My.Computer.Registry.SetValue(MSCFGReg, "backup", DDX.Common.GetWinDir & "\pss\" & FileName & ".lnk" & RegLoc)
                     End If
 
                     Dim Array_HKEY_Temp As String
@@ -333,7 +336,7 @@ Public Class winstartupprop
 
                     ' This covers indexes 2 to 5. With no selection (-1), nothing is written here.
                     If ImageComboBoxEdit1.SelectedIndex > 1 Then
-                        Dim MSCFGReg As String = "HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Shared Tools\MSConfig\startupreg\" & Array_Value(ArrayID)
+                        MSCFGReg = "HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Shared Tools\MSConfig\startupreg\" & Array_Value(ArrayID)
 
                         My.Computer.Registry.SetValue(MSCFGReg, "command", NewCommand)
                         My.Computer.Registry.SetValue(MSCFGReg, "hkey", Array_HKEY_Temp)
@@ -343,11 +346,28 @@ Public Class winstartupprop
                         My.Computer.Registry.SetValue(MSCFGReg, "inimapping", 0, Microsoft.Win32.RegistryValueKind.String)
                     End If
 
-                Catch ex As Exception : End Try
+                    ' The old data goes once the new data is written, unless the new data took its
+                    ' key.
+                    Dim OldReg As String
+                    If InStr(Array_Node(ArrayID), ":") Then
+                        '... from a startup folder
+                        OldReg = MSConfigStartupPath & Replace(Array_Extra(ArrayID), IO.Path.DirectorySeparatorChar, "^")
+                    Else
+                        ' MSConfig backup keys for registry items are named by the value name.
+                        ' Folder items use their full path with each path separator turned into
+                        ' "^", so "C:\A\b.lnk" becomes "C:^A^b.lnk".
+                        OldReg = MSConfigPath & Array_Value(ArrayID)
+                    End If
+                    If LCase("HKEY_LOCAL_MACHINE\" & OldReg) <> LCase(MSCFGReg) Then DDX.Registry.DeleteKey(Registry.LocalMachine, OldReg)
+
+                Catch ex As Exception
+                    ddxMsg.DisplayLocal("The startup entry could not be saved." & Chr(13) + Chr(10) & Chr(13) + Chr(10) & ex.Message, "Save Failed", ddxMsg.DDXButtons.OK, DDX.Common.GetFileImage("res_32x32_critical"), MessageBoxDefaultButton.Button1, "OK", "OK", "OK")
+                    Exit Sub
+                End Try
 
         End Select
 
-        ' This runs whether the entry is checked or not, and even when the steps above failed.
+        ' This runs whether the entry is checked or not, but not when the steps above failed.
         ' Splitting on CR alone leaves the LF at the start of each later line, so "a" CR LF "b" is
         ' stored as "a" and LF "b".
         If Not TextBox1.Text = CurrentDescription Then

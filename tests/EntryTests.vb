@@ -101,6 +101,67 @@ Public Class EntryTests
     End Sub
 
     <Fact>
+    Public Sub EditDetailsMovesADisabledEntryToTheChosenStartupFolder()
+        OnUiThread(Sub()
+                       AddRecord("TestApp", MakeTool("testapp.exe"), "HKCU", RunKey)
+                       Setting("ShowActive", 0)
+                       Dim main = OpenMain()
+                       Row(main, "TestApp").Selected = True
+                       WhenShown("Startup Program Details", Sub(form)
+                                                                CType(form, winstartupprop).ImageComboBoxEdit1.SelectedIndex = 1
+                                                                Press(form, "OK")
+                                                            End Sub)
+                       main.BarButtonItem6.PerformClick()
+                       Dim link = Path.Combine(UserStartup, "galnodex.lnk")
+                       Dim record = "HKEY_LOCAL_MACHINE\" & StartupFolder & "\" & link.Replace(Path.DirectorySeparatorChar, "^"c)
+                       Assert.Equal({"Startup", link}, {Registry.GetValue(record, "location", Nothing), Registry.GetValue(record, "path", Nothing)})
+                       Assert.False(DDXLibrary.DDX.Registry.IsKey(Registry.LocalMachine, StartupReg & "\TestApp"))
+                       Row(main, "galnodex").Checked = True
+                       Assert.True(File.Exists(link))
+                   End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EditDetailsThatCannotWriteTheNewPlaceKeepsTheEntryAndSaysSo()
+        OnUiThread(Sub()
+                       Dim command = MakeTool("testapp.exe")
+                       Registry.SetValue("HKEY_CURRENT_USER\" & RunKey, "TestApp", command)
+                       AddRecord("TestOff", MakeTool("testoff.exe"), "HKCU", RunKey)
+                       Setting("ShowActive", 0)
+                       ' Neither the all-users Startup folder nor windir\pss is there to take a shortcut.
+                       Dim pss = Path.Combine(Environment.GetEnvironmentVariable("windir"), "pss")
+                       Directory.Delete(CommonStartup)
+                       Directory.Delete(pss)
+                       Try
+                           Dim main = OpenMain()
+                           Dim told As Integer
+                           For Each name In {"TestApp", "TestOff"}
+                               Row(main, name).Selected = True
+                               WhenShown("Startup Program Details", Sub(form)
+                                                                        Dim dialog = CType(form, winstartupprop)
+                                                                        dialog.ImageComboBoxEdit1.SelectedIndex = 0
+                                                                        dialog.TextBox1.Text = "My words"
+                                                                        WhenShown("Save Failed", Sub(box)
+                                                                                                     told += 1
+                                                                                                     Press(box, "OK")
+                                                                                                 End Sub)
+                                                                        Press(dialog, "OK")
+                                                                    End Sub)
+                               main.BarButtonItem6.PerformClick()
+                           Next
+                           Assert.Equal(2, told)
+                           Assert.Equal(command, Registry.GetValue("HKEY_CURRENT_USER\" & RunKey, "TestApp", Nothing))
+                           Assert.True(DDXLibrary.DDX.Registry.IsKey(Registry.LocalMachine, StartupReg & "\TestOff"))
+                           Assert.False(DDXLibrary.DDX.Registry.IsKey(Registry.LocalMachine, StartupFolder))
+                           Assert.Null(Registry.GetValue(DDXLibrary.DDX.Common.SevenFixRegistry(True) & "\StartupMgr\Apps", "testapp.exe|galnodex", Nothing))
+                       Finally
+                           Directory.CreateDirectory(CommonStartup)
+                           Directory.CreateDirectory(pss)
+                       End Try
+                   End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DeleteAsksAndRemovesTheRunValue()
         OnUiThread(Sub()
                        Registry.SetValue("HKEY_CURRENT_USER\" & RunKey, "TestApp", MakeTool("testapp.exe"))

@@ -82,6 +82,15 @@ Public Class ListTests
     End Sub
 
     <Fact>
+    Public Sub AStartupCommandSplitsIntoItsParts()
+        Const Command As String = "C:\Tools\app.exe /log C:\Logs\run.txt"
+        Assert.Equal({"C:\Tools\app.exe", "C:\Tools\", "C:\Tools\app.exe"},
+                     {mod_startupmgr.GetPathFromString_Startup(Command, 1), mod_startupmgr.GetPathFromString_Startup(Command, 2), mod_startupmgr.GetPathFromString_Startup(Command, 0)})
+        Assert.Equal({"app", ""}, {mod_startupmgr.GetPathFromString_Startup("C:\Tools\app", 3), mod_startupmgr.GetPathFromString_Startup("C:\Tools\app.exe", 7)})
+        Assert.Equal("D:\Tools\app.exe", mod_startupmgr.GetPathFromString("D:\Tools\app.exe"))
+    End Sub
+
+    <Fact>
     Public Sub AKeyPressedInTheListRunsItsMenuItem()
         OnUiThread(Sub()
                        Dim main = OpenMain()

@@ -106,7 +106,7 @@ Public Class ToggleTests
     End Sub
 
     <Fact>
-    Public Sub TheDisableLinkIsHiddenWhileNothingIsSelected()
+    Public Sub TheDisableLinkIsHiddenAndDoesNothingWhileNothingIsSelected()
         OnUiThread(Sub()
                        Registry.SetValue("HKEY_CURRENT_USER\" & RunKey, "TestApp", MakeTool("testapp.exe"))
                        Dim main = OpenMain()
@@ -115,6 +115,9 @@ Public Class ToggleTests
                        Next
                        ClickOn(main.RichListView1)
                        Assert.False(main.NavBarItem2.Visible)
+                       main.NavBarItem2.PerformClick(Nothing)
+                       main.BarButtonItem3.PerformClick()
+                       Assert.True(Row(main, "TestApp").Checked)
                        Row(main, "TestApp").Selected = True
                        ClickOn(main.RichListView1)
                        Assert.True(main.NavBarItem2.Visible)
