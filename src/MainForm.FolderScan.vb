@@ -60,7 +60,7 @@ Partial Public Class MainForm
 
         'Read the stored startup list
         Try
-            ListFileData = SystemFileHelpers.DecryptString(My.Computer.FileSystem.ReadAllText(VALDETIALibrary.VALDETIA.Common.AppPath() & StringTable.ControlInfFileName), VALDETIALibrary.VALDETIA.Common.SevenFixRegistry(True))
+            ListFileData = SystemFileHelpers.DecryptString(My.Computer.FileSystem.ReadAllText(DDXLibrary.DDX.Common.AppPath() & StringTable.ControlInfFileName), DDXLibrary.DDX.Common.SevenFixRegistry(True))
         Catch ex As Exception
             MsgBox(StringTable.ControlInfReadErrorText, MsgBoxStyle.Information, StringTable.ControlInfReadErrorTitle)
         End Try
@@ -108,15 +108,15 @@ Partial Public Class MainForm
                             End If
                             sDisplayName = sArgumentsPart
 
-                            DisabledLine = VALDETIALibrary.VALDETIA.Common.Extract(SameRecord, sTargetPath)
-                            VALDETIALibrary.VALDETIA.Common.Extract(LastUpdateDate, sTargetPath)
+                            DisabledLine = DDXLibrary.DDX.Common.Extract(SameRecord, sTargetPath)
+                            DDXLibrary.DDX.Common.Extract(LastUpdateDate, sTargetPath)
 
                             sUserAccount = sStartAccount
                             sFileStatus = SystemFileHelpers.CheckFileStatus(sTargetPath)
                             sCompanyName = SystemFileHelpers.GetFileCompanyName(sTargetPath)
                             sLoc = startups
 
-                            m_MD5 = VALDETIALibrary.VALDETIA.Common.MD5File(sTargetPath)
+                            m_MD5 = DDXLibrary.DDX.Common.MD5File(sTargetPath)
                             ' Overrides the name from SplitFilePathParts with the text after the
                             ' last separator, e.g. "C:\Tools\app.exe" gives "app.exe". With no
                             ' separator, InStrRev returns 0 and the whole path is kept.
@@ -127,7 +127,7 @@ Partial Public Class MainForm
                                 ' missing value or a value of another type lands in the Catch,
                                 ' which gives the unknown result and status 3, so status 2 means a
                                 ' stored result was found.
-                                sResult = String.Join(" ", CType(My.Computer.Registry.GetValue(VALDETIALibrary.VALDETIA.Common.SevenFixRegistry(True) & StringTable.ResultsRegistrySubKey, m_Name & "|" & sCompanyName, ""), String()))
+                                sResult = String.Join(" ", CType(My.Computer.Registry.GetValue(DDXLibrary.DDX.Common.SevenFixRegistry(True) & StringTable.ResultsRegistrySubKey, m_Name & "|" & sCompanyName, ""), String()))
                                 sRating = GetResultText(0)
                                 sStatus = GetStatusText(2)
                             Catch ex As Exception
@@ -190,9 +190,9 @@ Partial Public Class MainForm
 
         Dim swSubkeyNames() As String
 
-        If VALDETIALibrary.VALDETIA.Registry.IsKey(Registry.LocalMachine, SystemFileHelpers.SecondComponentPath) Then
+        If DDXLibrary.DDX.Registry.IsKey(Registry.LocalMachine, SystemFileHelpers.SecondComponentPath) Then
             Try
-                swSubkeyNames = VALDETIALibrary.VALDETIA.Registry.GetAllKeys(Registry.LocalMachine, SystemFileHelpers.SecondComponentPath)
+                swSubkeyNames = DDXLibrary.DDX.Registry.GetAllKeys(Registry.LocalMachine, SystemFileHelpers.SecondComponentPath)
             Catch ex As Exception
 
             End Try
@@ -227,14 +227,14 @@ Partial Public Class MainForm
 
                         ' The key here is folder plus separator plus name, whereas shortcuts look
                         ' up by full target path.
-                        DisabledLine = VALDETIALibrary.VALDETIA.Common.Extract(SameRecord, sFolder & StringTable.RecordKeySeparatorA & m_Name)
-                        VALDETIALibrary.VALDETIA.Common.Extract(LastUpdateDate, sFolder & StringTable.RecordKeySeparatorB & m_Name)
+                        DisabledLine = DDXLibrary.DDX.Common.Extract(SameRecord, sFolder & StringTable.RecordKeySeparatorA & m_Name)
+                        DDXLibrary.DDX.Common.Extract(LastUpdateDate, sFolder & StringTable.RecordKeySeparatorB & m_Name)
 
                         sLoc = CStr(My.Computer.Registry.GetValue(StringTable.MachineHivePrefixD & SystemFileHelpers.SecondComponentPath & StringTable.KeySeparatorD & swSubkeyNames(i2), StringTable.LocationValueName, ""))
                         sFileStatus = StringTable.ServiceStatusText
                         sCompanyName = sTitle
 
-                        m_MD5 = VALDETIALibrary.VALDETIA.Common.MD5File(sTargetPath)
+                        m_MD5 = DDXLibrary.DDX.Common.MD5File(sTargetPath)
 
                         ' If the scope value matches neither case, sUserAccount keeps whatever the
                         ' previous entry set.
@@ -246,7 +246,7 @@ Partial Public Class MainForm
                         End Select
 
                         Try
-                            sResult = String.Join(" ", CType(My.Computer.Registry.GetValue(VALDETIALibrary.VALDETIA.Common.SevenFixRegistry(True) & StringTable.ResultsRegistrySubKey2, m_Name & "|" & sCompanyName, ""), String()))
+                            sResult = String.Join(" ", CType(My.Computer.Registry.GetValue(DDXLibrary.DDX.Common.SevenFixRegistry(True) & StringTable.ResultsRegistrySubKey2, m_Name & "|" & sCompanyName, ""), String()))
                             sRating = GetResultText(0)
                             sStatus = GetStatusText(2)
                         Catch ex As Exception
@@ -409,9 +409,9 @@ Partial Public Class MainForm
     Private Sub MainForm_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Re-read on every activation, so skin and topmost changes saved elsewhere apply when the
         ' window regains focus.
-        LookAndFeelManager.LookAndFeel.SetSkinStyle(VALDETIALibrary.VALDETIA.Registry.RegStringRead(StringTable.SkinRegistryKey, StringTable.SkinValueName, StringTable.DefaultSkinName))
+        LookAndFeelManager.LookAndFeel.SetSkinStyle(DDXLibrary.DDX.Registry.RegStringRead(StringTable.SkinRegistryKey, StringTable.SkinValueName, StringTable.DefaultSkinName))
         ' The integer setting converts to Boolean: any nonzero value makes the window topmost.
-        TopMost = VALDETIALibrary.VALDETIA.Registry.RegIntegerRead(StringTable.TopMostRegistryKey, StringTable.TopMostValueName, 0)
+        TopMost = DDXLibrary.DDX.Registry.RegIntegerRead(StringTable.TopMostRegistryKey, StringTable.TopMostValueName, 0)
 
     End Sub
 
@@ -438,15 +438,15 @@ Partial Public Class MainForm
         Application.DoEvents()
 
         ' Save the application window current state
-        VALDETIALibrary.VALDETIA.Registry.RegIntegerWrite(StringTable.WindowStateRegistryKey, StringTable.WindowStateValueName, iSelectedIndex)
+        DDXLibrary.DDX.Registry.RegIntegerWrite(StringTable.WindowStateRegistryKey, StringTable.WindowStateValueName, iSelectedIndex)
 
-        VALDETIALibrary.VALDETIA.Registry.RegIntegerWrite(StringTable.HeightRegistryKey, StringTable.HeightValueName, Me.Height)
-        VALDETIALibrary.VALDETIA.Registry.RegIntegerWrite(StringTable.WidthRegistryKey, StringTable.WidthValueName, Me.Width)
+        DDXLibrary.DDX.Registry.RegIntegerWrite(StringTable.HeightRegistryKey, StringTable.HeightValueName, Me.Height)
+        DDXLibrary.DDX.Registry.RegIntegerWrite(StringTable.WidthRegistryKey, StringTable.WidthValueName, Me.Width)
 
         ' Registry value names are case-insensitive, so "x" and "y" match the "X" and "Y" read
         ' back on load.
-        VALDETIALibrary.VALDETIA.Registry.RegIntegerWrite(StringTable.LeftRegistryKey, "x", Me.Left)
-        VALDETIALibrary.VALDETIA.Registry.RegIntegerWrite(StringTable.TopRegistryKey, "y", Me.Top)
+        DDXLibrary.DDX.Registry.RegIntegerWrite(StringTable.LeftRegistryKey, "x", Me.Left)
+        DDXLibrary.DDX.Registry.RegIntegerWrite(StringTable.TopRegistryKey, "y", Me.Top)
 
 
         ResultsList.Items.Clear()
@@ -472,16 +472,16 @@ Partial Public Class MainForm
         RestoreWindowSettings()
 
         ClientControlHost.AddClientControl(ResultsList)
-        ShowRegistryCheck.Checked = VALDETIALibrary.VALDETIA.Registry.RegIntegerRead(StringTable.ShowRegistryKey, StringTable.ShowRegistryValueName, 1)
-        ShowVersionCheck.Checked = VALDETIALibrary.VALDETIA.Registry.RegIntegerRead(StringTable.ShowVersionKey, StringTable.ShowVersionValueName, 1)
+        ShowRegistryCheck.Checked = DDXLibrary.DDX.Registry.RegIntegerRead(StringTable.ShowRegistryKey, StringTable.ShowRegistryValueName, 1)
+        ShowVersionCheck.Checked = DDXLibrary.DDX.Registry.RegIntegerRead(StringTable.ShowVersionKey, StringTable.ShowVersionValueName, 1)
 
         GetIsDirty()
 
-        LookAndFeelManager.LookAndFeel.SetSkinStyle(VALDETIALibrary.VALDETIA.Registry.RegStringRead(StringTable.SkinRegistryKey2, StringTable.SkinValueName2, StringTable.DefaultSkinName2))
+        LookAndFeelManager.LookAndFeel.SetSkinStyle(DDXLibrary.DDX.Registry.RegStringRead(StringTable.SkinRegistryKey2, StringTable.SkinValueName2, StringTable.DefaultSkinName2))
 
         ' A stored 0 hides the splitter and widens the options group to fill its container. A
         ' missing value defaults to 1.
-        If VALDETIALibrary.VALDETIA.Registry.RegIntegerRead(StringTable.ViewRegistryKey, StringTable.ZoomValueName, 1) = 0 Then
+        If DDXLibrary.DDX.Registry.RegIntegerRead(StringTable.ViewRegistryKey, StringTable.ZoomValueName, 1) = 0 Then
             OptionsGroup.Left = 2
             OptionsGroup.Width = OptionsContainer.Width - 3
             OptionsSplitter.Visible = False
@@ -491,40 +491,40 @@ Partial Public Class MainForm
 
         'Ancillary Options
 
-        FirstRunCheck.Checked = VALDETIALibrary.VALDETIA.Registry.RegIntegerRead(StringTable.FirstRunKey, StringTable.FirstRunValueName, 1)
+        FirstRunCheck.Checked = DDXLibrary.DDX.Registry.RegIntegerRead(StringTable.FirstRunKey, StringTable.FirstRunValueName, 1)
 
-        ShowEnabledOnlyCheck.Checked = VALDETIALibrary.VALDETIA.Registry.RegIntegerRead(StringTable.ViewRegistryKey2, StringTable.EnabledOnlyValueName, 1)
+        ShowEnabledOnlyCheck.Checked = DDXLibrary.DDX.Registry.RegIntegerRead(StringTable.ViewRegistryKey2, StringTable.EnabledOnlyValueName, 1)
 
-        Icon = VALDETIALibrary.VALDETIA.Common.ReturnIcon(VALDETIALibrary.VALDETIA.Common.GetFileImage(StringTable.AppIconFileName))
+        Icon = DDXLibrary.DDX.Common.ReturnIcon(DDXLibrary.DDX.Common.GetFileImage(StringTable.AppIconFileName))
 
         ' Columns 1 and 2 are visible unless their setting is stored as something other than 1.
-        If VALDETIALibrary.VALDETIA.Registry.RegIntegerRead(StringTable.SecondColumnKey, StringTable.SecondColumnValueName, 1) = 1 Then
+        If DDXLibrary.DDX.Registry.RegIntegerRead(StringTable.SecondColumnKey, StringTable.SecondColumnValueName, 1) = 1 Then
             ShowSecondColumnCheck.Checked = True
         Else
             CType(ResultsList.Columns.Item(1), LidorSystems.IntegralUI.Lists.ListBaseColumn).Visible = False
             ShowSecondColumnCheck.Checked = False
         End If
 
-        If VALDETIALibrary.VALDETIA.Registry.RegIntegerRead(StringTable.ThirdColumnKey, StringTable.ThirdColumnValueName, 1) = 1 Then
+        If DDXLibrary.DDX.Registry.RegIntegerRead(StringTable.ThirdColumnKey, StringTable.ThirdColumnValueName, 1) = 1 Then
             ShowThirdColumnCheck.Checked = True
         Else
             CType(ResultsList.Columns.Item(2), LidorSystems.IntegralUI.Lists.ListBaseColumn).Visible = False
             ShowThirdColumnCheck.Checked = False
         End If
 
-        If VALDETIALibrary.VALDETIA.Registry.RegIntegerRead(StringTable.StartupCheckKey, StringTable.StartupCheckValueName, 0) = 1 Then
+        If DDXLibrary.DDX.Registry.RegIntegerRead(StringTable.StartupCheckKey, StringTable.StartupCheckValueName, 0) = 1 Then
             StartupCheck.Checked = True
         Else
             StartupCheck.Checked = False
         End If
 
-        If VALDETIALibrary.VALDETIA.Registry.RegIntegerRead(StringTable.ScanOptionKey, StringTable.ScanOptionValueName, 0) = 1 Then
+        If DDXLibrary.DDX.Registry.RegIntegerRead(StringTable.ScanOptionKey, StringTable.ScanOptionValueName, 0) = 1 Then
             ScanOptionCheck.Checked = True
         Else
             ScanOptionCheck.Checked = False
         End If
 
-        If My.Computer.FileSystem.FileExists(VALDETIALibrary.VALDETIA.Common.AppPath() & StringTable.RequiredFileName) = False Then
+        If My.Computer.FileSystem.FileExists(DDXLibrary.DDX.Common.AppPath() & StringTable.RequiredFileName) = False Then
 
             Dim result As MsgBoxResult
 
@@ -546,29 +546,29 @@ Partial Public Class MainForm
     Private Sub RestoreWindowSettings()
 
         ' The flag is written the first time, so saved bounds are used from the next run on.
-        If VALDETIALibrary.VALDETIA.Registry.RegIntegerRead(StringTable.WindowSettingsKey, StringTable.SavedSettingsValueName, 0) = 1 Then
+        If DDXLibrary.DDX.Registry.RegIntegerRead(StringTable.WindowSettingsKey, StringTable.SavedSettingsValueName, 0) = 1 Then
 
-            Width = VALDETIALibrary.VALDETIA.Registry.RegIntegerRead(StringTable.WidthRegistryKey2, StringTable.WidthValueName2, 0)
-            Height = VALDETIALibrary.VALDETIA.Registry.RegIntegerRead(StringTable.HeightRegistryKey2, StringTable.HeightValueName2, 0)
-            WindowState = VALDETIALibrary.VALDETIA.Registry.RegIntegerRead(StringTable.WindowStateRegistryKey2, StringTable.WindowStateValueName2, 0)
+            Width = DDXLibrary.DDX.Registry.RegIntegerRead(StringTable.WidthRegistryKey2, StringTable.WidthValueName2, 0)
+            Height = DDXLibrary.DDX.Registry.RegIntegerRead(StringTable.HeightRegistryKey2, StringTable.HeightValueName2, 0)
+            WindowState = DDXLibrary.DDX.Registry.RegIntegerRead(StringTable.WindowStateRegistryKey2, StringTable.WindowStateValueName2, 0)
 
             ' A saved X of 0 counts as no saved position, so a window closed exactly at the left
             ' edge reopens centred.
-            If VALDETIALibrary.VALDETIA.Registry.RegIntegerRead(StringTable.LeftRegistryKey2, "X", 0) = 0 Then
+            If DDXLibrary.DDX.Registry.RegIntegerRead(StringTable.LeftRegistryKey2, "X", 0) = 0 Then
                 StartPosition = FormStartPosition.CenterScreen
                 Left = Left + (Width / 2) - (Width / 2)
                 Top = Top + (Height / 2) - (Height / 2)
             Else
-                Left = VALDETIALibrary.VALDETIA.Registry.RegIntegerRead(StringTable.LeftRegistryKey3, "X", 0)
-                Top = VALDETIALibrary.VALDETIA.Registry.RegIntegerRead(StringTable.TopRegistryKey2, "Y", 0)
+                Left = DDXLibrary.DDX.Registry.RegIntegerRead(StringTable.LeftRegistryKey3, "X", 0)
+                Top = DDXLibrary.DDX.Registry.RegIntegerRead(StringTable.TopRegistryKey2, "Y", 0)
             End If
 
         Else
             StartPosition = FormStartPosition.CenterScreen
-            VALDETIALibrary.VALDETIA.Registry.RegIntegerWrite(StringTable.WindowSettingsKey2, StringTable.SavedSettingsValueName2, 1)
+            DDXLibrary.DDX.Registry.RegIntegerWrite(StringTable.WindowSettingsKey2, StringTable.SavedSettingsValueName2, 1)
         End If
 
-        TopMost = VALDETIALibrary.VALDETIA.Registry.RegIntegerRead(StringTable.TopMostRegistryKey2, StringTable.TopMostValueName2, 0)
+        TopMost = DDXLibrary.DDX.Registry.RegIntegerRead(StringTable.TopMostRegistryKey2, StringTable.TopMostValueName2, 0)
 
     End Sub
 
