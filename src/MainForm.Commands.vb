@@ -6,7 +6,7 @@ Imports DDXLibrary.DDX
 Partial Public Class MainForm
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub NavBarEvent1(ByVal sender As System.Object, ByVal e As DevExpress.XtraNavBar.NavBarLinkEventArgs) Handles SecondNavItem.LinkClicked
+    Private Sub SecondNavItem_LinkClicked(ByVal sender As System.Object, ByVal e As DevExpress.XtraNavBar.NavBarLinkEventArgs) Handles SecondNavItem.LinkClicked
         ' With no focused row there is nothing to switch.
         If ResultsList.FocusedItem Is Nothing Then Exit Sub
         Select Case CType(SecondNavItem, DevExpress.XtraNavBar.NavElement).Caption
@@ -181,7 +181,7 @@ Partial Public Class MainForm
         DDXLibrary.DDX.Registry.RegIntegerWrite(StringTable.SettingsKeyIcons, StringTable.pIconDisplay, ShowIcons.Checked)
     End Sub
 
-    Private Sub NavBarEvent7(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HoverLabel.Click
+    Private Sub HoverLabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HoverLabel.Click
         DisplayLink()
     End Sub
 
@@ -197,18 +197,18 @@ Partial Public Class MainForm
             Catch ex As Exception
                 Exit Sub
             End Try
-            ' Gamma, Eta and Epsilon are escaped one by one, so the separators from StringTable
+            ' Command, Value and Publisher are escaped one by one, so the separators from StringTable
             ' stay literal. RndNum adds a different value to each request.
-            Dim sURL As Object = Common.Domain("") & StringTable.SearchUrlPath & SystemFileHelpers.EscapeUrlCharacters(CStr(SystemFileHelpers.ScanQueueGamma(iArray))) & StringTable.SearchUrlNameParam & SystemFileHelpers.EscapeUrlCharacters(CStr(SystemFileHelpers.ScanQueueEta(iArray))) & StringTable.SearchUrlFileParam & SystemFileHelpers.EscapeUrlCharacters(CStr(SystemFileHelpers.ScanQueueEpsilon(iArray))) & StringTable.SearchUrlRandomParam & Common.RndNum() & StringTable.SearchUrlSuffix
+            Dim sURL As Object = Common.Domain("") & StringTable.SearchUrlPath & SystemFileHelpers.EscapeUrlCharacters(CStr(SystemFileHelpers.ScanQueueCommand(iArray))) & StringTable.SearchUrlNameParam & SystemFileHelpers.EscapeUrlCharacters(CStr(SystemFileHelpers.ScanQueueValue(iArray))) & StringTable.SearchUrlFileParam & SystemFileHelpers.EscapeUrlCharacters(CStr(SystemFileHelpers.ScanQueuePublisher(iArray))) & StringTable.SearchUrlRandomParam & Common.RndNum() & StringTable.SearchUrlSuffix
             ' Calls the public static method of Microsoft.VisualBasic.Strings named by
-            ' StringTable.SearchHashFunction on the Eta value. That result is MD5-hashed and
+            ' StringTable.SearchHashFunction on the ScanQueueValue entry. That result is MD5-hashed and
             ' appended after the URL suffix.
-            Dim HashSource As Object = GetType(Strings).InvokeMember(StringTable.SearchHashFunction, BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, New Object() {SystemFileHelpers.ScanQueueEta(iArray)})
+            Dim HashSource As Object = GetType(Strings).InvokeMember(StringTable.SearchHashFunction, BindingFlags.InvokeMethod Or BindingFlags.Public Or BindingFlags.Static, Nothing, Nothing, New Object() {SystemFileHelpers.ScanQueueValue(iArray)})
             Common.BrowseTo(CStr(sURL & Common.MD5(CStr(HashSource))), "", True)
         End If
     End Sub
 
-    Private Sub NavBarEvent8(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HoverLabel.MouseEnter
+    Private Sub HoverLabel_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HoverLabel.MouseEnter
         ' Only the link text gets the underline. Any other text keeps the regular Tahoma look.
         If HoverLabel.Text = StringTable.HoverLinkText Then
             HoverLabel.Font = New System.Drawing.Font(StringTable.FontNameArial, 8.0!, System.Drawing.FontStyle.Underline)
@@ -217,17 +217,17 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub NavBarEvent11(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HoverLabel.MouseLeave
+    Private Sub HoverLabel_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HoverLabel.MouseLeave
         HoverLabel.Font = New System.Drawing.Font(StringTable.LeaveFontName, 8.0!, System.Drawing.FontStyle.Regular)
     End Sub
 
-    Private Sub NavBarEvent9(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NAVB_GroupControl.Click
+    Private Sub NAVB_GroupControl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NAVB_GroupControl.Click
 
     End Sub
-    Private Sub NavBarEvent13(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NAVB_GroupControl.MouseEnter
+    Private Sub NAVB_GroupControl_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NAVB_GroupControl.MouseEnter
         HoverLabel.Font = New System.Drawing.Font(StringTable.EnterFontName, 8.0!, System.Drawing.FontStyle.Regular)
     End Sub
-    Private Sub NavBarEvent10(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NAVB_GroupControl.MouseMove
+    Private Sub NAVB_GroupControl_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NAVB_GroupControl.MouseMove
         ' A new font only where an underline is left, not on every move.
         If HoverLabel.Font.Underline Then HoverLabel.Font = New System.Drawing.Font(StringTable.MoveFontName, 8.0!, System.Drawing.FontStyle.Regular)
     End Sub
@@ -269,35 +269,35 @@ Partial Public Class MainForm
         ' can still show a removed entry.
         Try
 
-            Dim Response As DialogResult = DisplayLocal(CStr(SystemFileHelpers.ScanQueueEta(iArray) & StringTable.DeletePromptPart1 & StringTable.DeletePromptPart2 & StringTable.DeletePromptPart3 & StringTable.DeletePromptPart4 & StringTable.DeletePromptPart5 & StringTable.DeletePromptPart6), StringTable.SureToDeleteEntry, DDXButtons.btnNoYes, Common.GetFileImage(StringTable.msg_del16), MessageBoxDefaultButton.Button2, StringTable.ButtonCaption1, StringTable.ButtonCaption2, StringTable.ButtonCaption3)
+            Dim Response As DialogResult = DisplayLocal(CStr(SystemFileHelpers.ScanQueueValue(iArray) & StringTable.DeletePromptPart1 & StringTable.DeletePromptPart2 & StringTable.DeletePromptPart3 & StringTable.DeletePromptPart4 & StringTable.DeletePromptPart5 & StringTable.DeletePromptPart6), StringTable.SureToDeleteEntry, DDXButtons.btnNoYes, Common.GetFileImage(StringTable.msg_del16), MessageBoxDefaultButton.Button2, StringTable.ButtonCaption1, StringTable.ButtonCaption2, StringTable.ButtonCaption3)
 
             If Response = Windows.Forms.DialogResult.Yes Then
                 ' An unchecked item means a disabled entry. Disabled and enabled entries are
                 ' stored in different places, so each needs its own delete.
                 Select Case CBool(ResultsList.FocusedItem.Checked)
                     Case Not dEnabled
-                        ' A Theta value containing ":" marks a path-style entry, such as a file in
+                        ' A Node value containing ":" marks a path-style entry, such as a file in
                         ' a startup folder. Other values are treated as a registry key path.
-                        If InStr(CStr(SystemFileHelpers.ScanQueueTheta(iArray)), ":") <> 0 Then
+                        If InStr(CStr(SystemFileHelpers.ScanQueueNode(iArray)), ":") <> 0 Then
                             ' A disabled path-style entry is a key under SecondComponentPath and
-                            ' ExplorerRun. Its name is the Nu value with every StringTable.NDS
+                            ' ExplorerRun. Its name is the Extra value with every StringTable.NDS
                             ' replaced by "^".
-                            DDXLibrary.DDX.Registry.DeleteKey(Microsoft.Win32.Registry.LocalMachine, SystemFileHelpers.SecondComponentPath & StringTable.ExplorerRun & Replace(CStr(SystemFileHelpers.ScanQueueNu(iArray)), StringTable.NDS, "^"))
+                            DDXLibrary.DDX.Registry.DeleteKey(Microsoft.Win32.Registry.LocalMachine, SystemFileHelpers.SecondComponentPath & StringTable.ExplorerRun & Replace(CStr(SystemFileHelpers.ScanQueueExtra(iArray)), StringTable.NDS, "^"))
                         Else
                             ' A disabled registry entry is a key under the disabled-items subkey,
-                            ' named by its Eta value.
-                            DDXLibrary.DDX.Registry.DeleteKey(Microsoft.Win32.Registry.LocalMachine, CStr(SystemFileHelpers.FirstComponentPath & StringTable.DisabledItemsSubkey & SystemFileHelpers.ScanQueueEta(iArray)))
+                            ' named by its ScanQueueValue entry.
+                            DDXLibrary.DDX.Registry.DeleteKey(Microsoft.Win32.Registry.LocalMachine, CStr(SystemFileHelpers.FirstComponentPath & StringTable.DisabledItemsSubkey & SystemFileHelpers.ScanQueueValue(iArray)))
                         End If
                     Case dEnabled
-                        Select Case InStr(CStr(SystemFileHelpers.ScanQueueTheta(iArray)), ":") <> 0
+                        Select Case InStr(CStr(SystemFileHelpers.ScanQueueNode(iArray)), ":") <> 0
                             Case True
                                 ' An enabled path-style entry is the file itself, so this removes
                                 ' it from disk.
-                                My.Computer.FileSystem.DeleteFile(CStr(SystemFileHelpers.ScanQueueNu(iArray)))
+                                My.Computer.FileSystem.DeleteFile(CStr(SystemFileHelpers.ScanQueueExtra(iArray)))
                             Case False
-                                ' An enabled registry entry is a value: the Iota hive, the Theta
-                                ' key and the Eta value name.
-                                DDXLibrary.DDX.Registry.DeleteValue(DDXLibrary.DDX.Registry.ConvertHive(CStr(SystemFileHelpers.ScanQueueIota(iArray))), CStr(SystemFileHelpers.ScanQueueTheta(iArray)), CStr(SystemFileHelpers.ScanQueueEta(iArray)))
+                                ' An enabled registry entry is a value: the HKEY hive, the Node
+                                ' key and the ScanQueueValue name.
+                                DDXLibrary.DDX.Registry.DeleteValue(DDXLibrary.DDX.Registry.ConvertHive(CStr(SystemFileHelpers.ScanQueueHKEY(iArray))), CStr(SystemFileHelpers.ScanQueueNode(iArray)), CStr(SystemFileHelpers.ScanQueueValue(iArray)))
                         End Select
                 End Select
                 RefreshAll()

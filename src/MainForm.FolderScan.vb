@@ -25,7 +25,7 @@ Partial Public Class MainForm
         Dim sArguments As String
         Dim sProgramPath As String
         Dim sTemp As String
-        Dim DisabledLine As Integer
+        Dim IconIndex As Integer
         Dim sLoc As String
         Dim sCommand As String
         Dim m_MD5 As String
@@ -108,8 +108,8 @@ Partial Public Class MainForm
                             End If
                             sDisplayName = sArgumentsPart
 
-                            DisabledLine = DDXLibrary.DDX.Common.Extract(SameRecord, sTargetPath)
-                            DDXLibrary.DDX.Common.Extract(LastUpdateDate, sTargetPath)
+                            IconIndex = DDXLibrary.DDX.Common.Extract(SmallIconList, sTargetPath)
+                            DDXLibrary.DDX.Common.Extract(LargeIconList, sTargetPath)
 
                             sUserAccount = sStartAccount
                             sFileStatus = SystemFileHelpers.CheckFileStatus(sTargetPath)
@@ -166,7 +166,7 @@ Partial Public Class MainForm
 
                             ' Startup-folder entries are stored with enabled flag 1 and keyed by
                             ' file name.
-                            AddStartupEntry(m_Name, sTargetPath, sProgramName, sArguments, sCompanyName, sFileStatus, sDisplayName, sUserAccount, sCommand, CStr(DisabledLine), sStatus, sLoc, 1, sResult, sRating, m_MD5)
+                            AddStartupEntry(m_Name, sTargetPath, sProgramName, sArguments, sCompanyName, sFileStatus, sDisplayName, sUserAccount, sCommand, CStr(IconIndex), sStatus, sLoc, 1, sResult, sRating, m_MD5)
 
                         End If
 
@@ -213,7 +213,7 @@ Partial Public Class MainForm
                         sProgramName = CStr(My.Computer.Registry.GetValue(StringTable.MachineHivePrefixB & SystemFileHelpers.SecondComponentPath & StringTable.KeySeparatorB & swSubkeyNames(i2), StringTable.DisplayNameValueName, ""))
                         sDisplayName = CStr(My.Computer.Registry.GetValue(StringTable.MachineHivePrefixC & SystemFileHelpers.SecondComponentPath & StringTable.KeySeparatorC & swSubkeyNames(i2), StringTable.PathValueName, ""))
 
-                        ListCount = SystemFileHelpers.ScanQueueGamma.Count
+                        ListCount = SystemFileHelpers.ScanQueueCommand.Count
                         sProgramText = sDisplayName & StringTable.LocationSuffix
                         sCommand = ""
                         sTargetPath = sProgramFile
@@ -227,8 +227,8 @@ Partial Public Class MainForm
 
                         ' The key here is folder plus separator plus name, whereas shortcuts look
                         ' up by full target path.
-                        DisabledLine = DDXLibrary.DDX.Common.Extract(SameRecord, sFolder & StringTable.RecordKeySeparatorA & m_Name)
-                        DDXLibrary.DDX.Common.Extract(LastUpdateDate, sFolder & StringTable.RecordKeySeparatorB & m_Name)
+                        IconIndex = DDXLibrary.DDX.Common.Extract(SmallIconList, sFolder & StringTable.RecordKeySeparatorA & m_Name)
+                        DDXLibrary.DDX.Common.Extract(LargeIconList, sFolder & StringTable.RecordKeySeparatorB & m_Name)
 
                         sLoc = CStr(My.Computer.Registry.GetValue(StringTable.MachineHivePrefixD & SystemFileHelpers.SecondComponentPath & StringTable.KeySeparatorD & swSubkeyNames(i2), StringTable.LocationValueName, ""))
                         sFileStatus = StringTable.ServiceStatusText
@@ -275,7 +275,7 @@ Partial Public Class MainForm
 
                         ' Registry entries are stored with enabled flag 0 and keyed by their
                         ' target path.
-                        AddStartupEntry(sTargetPath, sTargetPath, sProgramName, sArguments, sCompanyName, sFileStatus, sDisplayName, sUserAccount, sCommand, CStr(DisabledLine), sStatus, sLoc, 0, sResult, sRating, m_MD5)
+                        AddStartupEntry(sTargetPath, sTargetPath, sProgramName, sArguments, sCompanyName, sFileStatus, sDisplayName, sUserAccount, sCommand, CStr(IconIndex), sStatus, sLoc, 0, sResult, sRating, m_MD5)
 
                     End If
 
@@ -292,24 +292,24 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub AddStartupEntry(ByVal sName As String, ByVal sTargetPath As String, ByVal sProgramName As String, ByVal sArguments As String, ByVal sCompanyName As String, ByVal sFileStatus As String, ByVal sDisplayName As String, ByVal sUserAccount As String, ByVal sCommand As String, ByVal sDisabledLine As String, ByVal sStatus As String, ByVal sLocation As String, ByVal iEnabled As Integer, ByVal sResult As String, ByVal sRating As String, ByVal sMD5 As String)
+    Private Sub AddStartupEntry(ByVal sName As String, ByVal sTargetPath As String, ByVal sCommand As String, ByVal sArguments As String, ByVal sCompanyName As String, ByVal sStatus As String, ByVal sDisplayName As String, ByVal sNode As String, ByVal sHkey As String, ByVal sIcon As String, ByVal sRank As String, ByVal sLocation As String, ByVal iEnabled As Integer, ByVal sResult As String, ByVal sRating As String, ByVal sMD5 As String)
 
-        SystemFileHelpers.ScanQueueGamma.Add(sProgramName)
-        SystemFileHelpers.ScanQueueBeta.Add(sTargetPath)
-        SystemFileHelpers.ScanQueueZeta.Add(sFileStatus)
-        SystemFileHelpers.ScanQueueEpsilon.Add(sCompanyName)
-        SystemFileHelpers.ScanQueueEta.Add(sDisplayName)
-        SystemFileHelpers.ScanQueueTheta.Add(sUserAccount)
-        SystemFileHelpers.ScanQueueIota.Add(sCommand)
-        SystemFileHelpers.ScanQueueDelta.Add(sArguments)
-        SystemFileHelpers.ScanQueueKappa.Add(sDisabledLine)
-        SystemFileHelpers.ScanQueueLambda.Add(sStatus)
-        SystemFileHelpers.ScanQueueNu.Add(sLocation)
-        SystemFileHelpers.ScanQueueMu.Add(iEnabled)
-        SystemFileHelpers.ScanQueueXi.Add(sResult)
-        SystemFileHelpers.ScanQueueOmicron.Add(sRating)
-        SystemFileHelpers.ScanQueueAlpha.Add(sMD5)
-        SystemFileHelpers.ScanQueuePi.Add(sName)
+        SystemFileHelpers.ScanQueueCommand.Add(sCommand)
+        SystemFileHelpers.ScanQueueProperFilename.Add(sTargetPath)
+        SystemFileHelpers.ScanQueueStatus.Add(sStatus)
+        SystemFileHelpers.ScanQueuePublisher.Add(sCompanyName)
+        SystemFileHelpers.ScanQueueValue.Add(sDisplayName)
+        SystemFileHelpers.ScanQueueNode.Add(sNode)
+        SystemFileHelpers.ScanQueueHKEY.Add(sHkey)
+        SystemFileHelpers.ScanQueueArguments.Add(sArguments)
+        SystemFileHelpers.ScanQueueIcon.Add(sIcon)
+        SystemFileHelpers.ScanQueueRank.Add(sRank)
+        SystemFileHelpers.ScanQueueExtra.Add(sLocation)
+        SystemFileHelpers.ScanQueueEnabled.Add(iEnabled)
+        SystemFileHelpers.ScanQueueDescription.Add(sResult)
+        SystemFileHelpers.ScanQueueRecommend.Add(sRating)
+        SystemFileHelpers.ScanQueueHash.Add(sMD5)
+        SystemFileHelpers.ScanQueueShortFile.Add(sName)
 
     End Sub
 
@@ -327,7 +327,7 @@ Partial Public Class MainForm
         Dim i As Integer
         Dim ProgramName As String
 
-        For i = 0 To SystemFileHelpers.ScanQueueAlpha.Count - 1
+        For i = 0 To SystemFileHelpers.ScanQueueHash.Count - 1
 
             Dim m_lvitem As New LidorSystems.IntegralUI.Lists.ListViewItem
             Dim m_lvSubitem As New LidorSystems.IntegralUI.Lists.ListViewSubItem
@@ -335,17 +335,17 @@ Partial Public Class MainForm
             Me.Tag -= 1
             ' The record number string serves as both the tag and the image index, so it must
             ' convert to a valid image index.
-            m_lvitem.Tag = SystemFileHelpers.ScanQueueKappa(i)
-            m_lvSubitem.Text = SystemFileHelpers.ScanQueueEta(i)
-            m_lvitem.ImageIndex = SystemFileHelpers.ScanQueueKappa(i)
-            m_lvitem.SelectedImageIndex = SystemFileHelpers.ScanQueueKappa(i)
+            m_lvitem.Tag = SystemFileHelpers.ScanQueueIcon(i)
+            m_lvSubitem.Text = SystemFileHelpers.ScanQueueValue(i)
+            m_lvitem.ImageIndex = SystemFileHelpers.ScanQueueIcon(i)
+            m_lvitem.SelectedImageIndex = SystemFileHelpers.ScanQueueIcon(i)
 
             ' With the filter on, entries whose enabled flag is not 1 are skipped before any
             ' subitem is built.
             Select Case ShowEnabledOnlyCheck.Checked
                 Case False
                 Case checkOn
-                    If SystemFileHelpers.ScanQueueMu(i) = "1" Then
+                    If SystemFileHelpers.ScanQueueEnabled(i) = "1" Then
                         m_lvitem.Checked = True
                     Else
                         Continue For
@@ -353,7 +353,7 @@ Partial Public Class MainForm
             End Select
 
             'Set The State of Enabled
-            If SystemFileHelpers.ScanQueueMu(i) = "1" Then
+            If SystemFileHelpers.ScanQueueEnabled(i) = "1" Then
                 m_lvitem.Checked = True
             Else
                 m_lvitem.Checked = False
@@ -362,16 +362,16 @@ Partial Public Class MainForm
             m_lvitem.SubItems.Add(m_lvSubitem)
 
             m_lvSubitem = New LidorSystems.IntegralUI.Lists.ListViewSubItem
-            m_lvSubitem.Text = SystemFileHelpers.ScanQueueEpsilon(i)
+            m_lvSubitem.Text = SystemFileHelpers.ScanQueuePublisher(i)
 
             m_lvitem.SubItems.Add(m_lvSubitem)
 
             m_lvSubitem = New LidorSystems.IntegralUI.Lists.ListViewSubItem
-            m_lvSubitem.Text = SystemFileHelpers.ScanQueueLambda(i)
+            m_lvSubitem.Text = SystemFileHelpers.ScanQueueRank(i)
             ProgramName = ""
             ' Only the four known status texts get wrapped content. Any other status shows as
             ' plain text.
-            Select Case SystemFileHelpers.ScanQueueLambda(i)
+            Select Case SystemFileHelpers.ScanQueueRank(i)
                 Case StringTable.StatusTextA : m_lvSubitem.Content = StringTable.StatusOpenA & m_lvSubitem.Text & StringTable.StatusCloseA
                 Case StringTable.StatusTextB : m_lvSubitem.Content = StringTable.StatusOpenB & m_lvSubitem.Text & StringTable.StatusCloseB
                 Case StringTable.StatusTextC : m_lvSubitem.Content = StringTable.StatusOpenC & m_lvSubitem.Text & StringTable.StatusCloseC
@@ -381,11 +381,11 @@ Partial Public Class MainForm
             m_lvitem.SubItems.Add(m_lvSubitem)
 
             m_lvSubitem = New LidorSystems.IntegralUI.Lists.ListViewSubItem
-            m_lvSubitem.Text = SystemFileHelpers.ScanQueueBeta(i)
+            m_lvSubitem.Text = SystemFileHelpers.ScanQueueProperFilename(i)
             m_lvitem.SubItems.Add(m_lvSubitem)
 
             m_lvSubitem = New LidorSystems.IntegralUI.Lists.ListViewSubItem
-            m_lvSubitem.Text = SystemFileHelpers.ScanQueueIota(i) & StringTable.CommandSeparator & SystemFileHelpers.ScanQueueTheta(i)
+            m_lvSubitem.Text = SystemFileHelpers.ScanQueueHKEY(i) & StringTable.CommandSeparator & SystemFileHelpers.ScanQueueNode(i)
             m_lvitem.SubItems.Add(m_lvSubitem)
 
 

@@ -39,7 +39,7 @@ Partial Public Class MainForm
             Case CheckState.Checked
                 ' Only a Yes result goes on. Any other result leaves before any registry or file
                 ' change and before the queue state and captions below are updated.
-                If SystemFileHelpers.ScanQueueZeta(CInt(locLINode.Tag)) = cnsFALSE Then
+                If SystemFileHelpers.ScanQueueStatus(CInt(locLINode.Tag)) = cnsFALSE Then
                     Select Case ddxMsg.DisplayLocal(cnsText2, cnsTitle2, ddxMsg.DDXButtons.OKCancel, GetFileImage(cnsCustomImageWarn), MessageBoxDefaultButton.Button1, cnsChkCustomMessage, cnsChkCustomCaption, cnsChkCustomReg)
                         Case Windows.Forms.DialogResult.Yes
                         Case Else
@@ -47,9 +47,9 @@ Partial Public Class MainForm
                     End Select
                 End If
 
-                ' An entry whose Theta value holds no colon is handled as a registry value. One
-                ' whose Theta value holds a colon is handled as a file.
-                If InStr(CStr(SystemFileHelpers.ScanQueueTheta(CInt(locLINode.Tag))), ":") = 0 Then
+                ' An entry whose Node value holds no colon is handled as a registry value. One
+                ' whose Node value holds a colon is handled as a file.
+                If InStr(CStr(SystemFileHelpers.ScanQueueNode(CInt(locLINode.Tag))), ":") = 0 Then
                     'remove from winini
                     Try
                         locProgReg = cnsWinINIm + locProgName
@@ -93,14 +93,14 @@ Partial Public Class MainForm
                 Else
                     'remove from files
                     Try
-                        ' The record key name is the Nu value with every cnsHKLM occurrence
+                        ' The record key name is the Extra value with every cnsHKLM occurrence
                         ' replaced by ^.
-                        locProgReg = cnsFilesm + Replace(CStr(SystemFileHelpers.ScanQueueNu(CInt(locLINode.Tag))), cnsHKLM, "^")
+                        locProgReg = cnsFilesm + Replace(CStr(SystemFileHelpers.ScanQueueExtra(CInt(locLINode.Tag))), cnsHKLM, "^")
                         locProgPath = My.Computer.Registry.GetValue(locRegHive + cnsRegICom + locProgReg, cnsRegICom1, "")
                         locProgName = My.Computer.Registry.GetValue(locRegHive + cnsRegICom + locProgReg, cnsRegICom2, "")
                         ' The file goes back before its record is deleted. If the move throws, the
                         ' empty Catch skips the delete and the record stays.
-                        My.Computer.FileSystem.MoveFile(locProgPath, SystemFileHelpers.ScanQueueTheta(CInt(locLINode.Tag)) & cnsChr32 & locProgName & cnsCMMoved)
+                        My.Computer.FileSystem.MoveFile(locProgPath, SystemFileHelpers.ScanQueueNode(CInt(locLINode.Tag)) & cnsChr32 & locProgName & cnsCMMoved)
                         DDX.Registry.DeleteKey(Registry.LocalMachine, locProgReg)
                         locProgCMD = My.Computer.Registry.GetValue(locRegHive + cnsRegICom + locProgReg, cnsRegICom4, "")
                     Catch ex As Exception
@@ -109,15 +109,15 @@ Partial Public Class MainForm
 
                 End If
             Case CheckState.Unchecked
-                If InStr(CStr(SystemFileHelpers.ScanQueueTheta(CInt(locLINode.Tag))), ":") = 0 Then
+                If InStr(CStr(SystemFileHelpers.ScanQueueNode(CInt(locLINode.Tag))), ":") = 0 Then
                     'add to winini
                     locProgReg = cnsWinINIm
                     ' The record is built from the scan queue entry at this item's Tag, not from
                     ' the list text.
-                    locProgPath = SystemFileHelpers.ScanQueueGamma(CInt(locLINode.Tag))
-                    locRegPath = SystemFileHelpers.ScanQueueIota(CInt(locLINode.Tag))
-                    locProgName = SystemFileHelpers.ScanQueueEta(CInt(locLINode.Tag))
-                    locProgCMD = SystemFileHelpers.ScanQueueTheta(CInt(locLINode.Tag))
+                    locProgPath = SystemFileHelpers.ScanQueueCommand(CInt(locLINode.Tag))
+                    locRegPath = SystemFileHelpers.ScanQueueHKEY(CInt(locLINode.Tag))
+                    locProgName = SystemFileHelpers.ScanQueueValue(CInt(locLINode.Tag))
+                    locProgCMD = SystemFileHelpers.ScanQueueNode(CInt(locLINode.Tag))
 
                     'write to registry, remove from winini
                     DDX.Registry.DeleteValue(DDX.Registry.ConvertHive(locRegPath), locProgCMD, locLINode.SubItems(0).Text)
@@ -134,27 +134,27 @@ Partial Public Class MainForm
                     Dim locRunPrefix As String
                     Dim locRunSuffix As String
                     locRunPrefix = GetWinDir() & cnsSPostMoved
-                    ' If Theta matches neither setting, locRunSuffix stays Nothing, and the &
+                    ' If Node matches neither setting, locRunSuffix stays Nothing, and the &
                     ' concatenations below treat it as an empty string.
-                    If SystemFileHelpers.ScanQueueTheta(CInt(locLINode.Tag)) = SystemFileHelpers.UserRegistrySetting Then locRunSuffix = cnsDelCurrentUser
-                    If SystemFileHelpers.ScanQueueTheta(CInt(locLINode.Tag)) = SystemFileHelpers.MachineRegistrySetting Then locRunSuffix = cnsDelAllUsers
+                    If SystemFileHelpers.ScanQueueNode(CInt(locLINode.Tag)) = SystemFileHelpers.UserRegistrySetting Then locRunSuffix = cnsDelCurrentUser
+                    If SystemFileHelpers.ScanQueueNode(CInt(locLINode.Tag)) = SystemFileHelpers.MachineRegistrySetting Then locRunSuffix = cnsDelAllUsers
 
                     ' The file is moved before any record is written. If the move throws, nothing
                     ' is recorded for it.
-                    My.Computer.FileSystem.MoveFile(CStr(SystemFileHelpers.ScanQueueNu(CInt(locLINode.Tag))), locRunPrefix & SystemFileHelpers.ScanQueueEta(CInt(locLINode.Tag)) & cnsCMMoved & locRunSuffix)
+                    My.Computer.FileSystem.MoveFile(CStr(SystemFileHelpers.ScanQueueExtra(CInt(locLINode.Tag))), locRunPrefix & SystemFileHelpers.ScanQueueValue(CInt(locLINode.Tag)) & cnsCMMoved & locRunSuffix)
 
-                    locProgReg = cnsFILEm + Replace(CStr(SystemFileHelpers.ScanQueueNu(CInt(locLINode.Tag))), cnsHKLM, "^")
-                    My.Computer.Registry.SetValue(cnsPreWriteReg + locProgReg, cnsRegICom1, locRunPrefix & SystemFileHelpers.ScanQueueEta(CInt(locLINode.Tag)) & cnsPreCMReg1 & locRunSuffix)
-                    My.Computer.Registry.SetValue(cnsPreWriteReg + locProgReg, cnsRegICom2, SystemFileHelpers.ScanQueueGamma(CInt(locLINode.Tag)))
-                    My.Computer.Registry.SetValue(cnsPreWriteReg + locProgReg, cnsRegICom3, SystemFileHelpers.ScanQueueEta(CInt(locLINode.Tag)))
+                    locProgReg = cnsFILEm + Replace(CStr(SystemFileHelpers.ScanQueueExtra(CInt(locLINode.Tag))), cnsHKLM, "^")
+                    My.Computer.Registry.SetValue(cnsPreWriteReg + locProgReg, cnsRegICom1, locRunPrefix & SystemFileHelpers.ScanQueueValue(CInt(locLINode.Tag)) & cnsPreCMReg1 & locRunSuffix)
+                    My.Computer.Registry.SetValue(cnsPreWriteReg + locProgReg, cnsRegICom2, SystemFileHelpers.ScanQueueCommand(CInt(locLINode.Tag)))
+                    My.Computer.Registry.SetValue(cnsPreWriteReg + locProgReg, cnsRegICom3, SystemFileHelpers.ScanQueueValue(CInt(locLINode.Tag)))
                     My.Computer.Registry.SetValue(cnsPreWriteReg + locProgReg, cnsRegICom4, locRunSuffix)
-                    My.Computer.Registry.SetValue(cnsPreWriteReg + locProgReg, cnsRegICom5, SystemFileHelpers.ScanQueueNu(CInt(locLINode.Tag)))
+                    My.Computer.Registry.SetValue(cnsPreWriteReg + locProgReg, cnsRegICom5, SystemFileHelpers.ScanQueueExtra(CInt(locLINode.Tag)))
                 End If
         End Select
 
         ' Stores the new state so later lookups by Tag see it. Every early Exit Sub above skips
         ' this and the caption update.
-        SystemFileHelpers.ScanQueueMu(CInt(locLINode.Tag)) = locLINode.CheckState
+        SystemFileHelpers.ScanQueueEnabled(CInt(locLINode.Tag)) = locLINode.CheckState
         If locLINode.CheckState = CheckState.Checked Then
             SecondNavItem.Caption = cnsSButtonPresetOnResume
             tbiStartup.Caption = cnsSButtonPresetOnResume
@@ -215,20 +215,20 @@ Partial Public Class MainForm
 
         Try
             Dim locStartupImage As Integer
-            ' Kappa is used as an index into ImageList2. A bad index throws and is swallowed by
+            ' Icon is used as an index into ImageList2. A bad index throws and is swallowed by
             ' the Catch below.
-            locStartupImage = CInt(SystemFileHelpers.ScanQueueKappa(locThisNode))
+            locStartupImage = CInt(SystemFileHelpers.ScanQueueIcon(locThisNode))
             StatusLabel.Text = strContents.Object.SubItems(1).Text
             SubtitleLabel.Text = strContents.Object.SubItems(0).Text
-            TitleLabel.Text = SystemFileHelpers.ScanQueueXi(locThisNode)
+            TitleLabel.Text = SystemFileHelpers.ScanQueueDescription(locThisNode)
             IconPictureBox.Image = ImageList2.Images.Item(locStartupImage)
-            siInTray.Caption = cnsIntrayHot & SystemFileHelpers.ScanQueueGamma(locThisNode)
+            siInTray.Caption = cnsIntrayHot & SystemFileHelpers.ScanQueueCommand(locThisNode)
             ' Lets the labels repaint before the rest runs, but other queued events may run here
             ' too.
             Application.DoEvents()
-            ' Lambda selects one of three hint states. Only cnsTrue gets the arrow cursor; the
+            ' Rank selects one of three hint states. Only cnsTrue gets the arrow cursor; the
             ' other two get the hand cursor.
-            Select Case SystemFileHelpers.ScanQueueLambda(locThisNode)
+            Select Case SystemFileHelpers.ScanQueueRank(locThisNode)
                 Case cnsTrue
                     HoverLabel.Text = cnsManagerCNT
                     HoverLabel.ForeColor = Color.Black
@@ -297,17 +297,17 @@ Partial Public Class MainForm
                 Exit Sub
             End Try
 
-            tmpstr = cnsHintDesc & SystemFileHelpers.ScanQueueEpsilon(CInt(tmpint)) & vbNewLine + vbNewLine
-            tmpstr += cnsHintCompany & SystemFileHelpers.ScanQueueXi(CInt(tmpint)) & vbNewLine & vbNewLine
-            tmpstr += cnsHintManager & SystemFileHelpers.ScanQueueLambda(CInt(tmpint)) & vbNewLine & vbNewLine
-            tmpstr += SystemFileHelpers.ScanQueueGamma(CInt(tmpint)) & vbNewLine & vbNewLine
+            tmpstr = cnsHintDesc & SystemFileHelpers.ScanQueuePublisher(CInt(tmpint)) & vbNewLine + vbNewLine
+            tmpstr += cnsHintCompany & SystemFileHelpers.ScanQueueDescription(CInt(tmpint)) & vbNewLine & vbNewLine
+            tmpstr += cnsHintManager & SystemFileHelpers.ScanQueueRank(CInt(tmpint)) & vbNewLine & vbNewLine
+            tmpstr += SystemFileHelpers.ScanQueueCommand(CInt(tmpint)) & vbNewLine & vbNewLine
 
-            ' With no Iota value the hint ends with Theta alone. Otherwise Iota and Theta are
+            ' With no HKEY value the hint ends with Node alone. Otherwise HKEY and Node are
             ' joined by cnsChr32.
-            If SystemFileHelpers.ScanQueueIota(CInt(tmpint)) = "" Then
-                tmpstr += SystemFileHelpers.ScanQueueTheta(CInt(tmpint))
+            If SystemFileHelpers.ScanQueueHKEY(CInt(tmpint)) = "" Then
+                tmpstr += SystemFileHelpers.ScanQueueNode(CInt(tmpint))
             Else
-                tmpstr += SystemFileHelpers.ScanQueueIota(CInt(tmpint)) & cnsChr32 & SystemFileHelpers.ScanQueueTheta(CInt(tmpint))
+                tmpstr += SystemFileHelpers.ScanQueueHKEY(CInt(tmpint)) & cnsChr32 & SystemFileHelpers.ScanQueueNode(CInt(tmpint))
             End If
 
             Try

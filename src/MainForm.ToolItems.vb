@@ -11,12 +11,12 @@ Partial Public Class MainForm
     Private Sub LaunchItem_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
             Dim arguments As String, fileName As String
-            ' The focused row's Tag holds an index into both ScanQueueBeta and ScanQueueDelta, so
+            ' The focused row's Tag holds an index into both ScanQueueProperFilename and ScanQueueArguments, so
             ' the two lists must stay aligned entry for entry. If no row is focused or the launch
             ' fails, the exception ends the handler quietly.
             Dim index As Integer = CInt(CType(ResultsList.FocusedItem, LidorSystems.IntegralUI.ObjectBase).Tag)
-            fileName = CStr(SystemFileHelpers.ScanQueueBeta(index))
-            arguments = CStr(SystemFileHelpers.ScanQueueDelta(index))
+            fileName = CStr(SystemFileHelpers.ScanQueueProperFilename(index))
+            arguments = CStr(SystemFileHelpers.ScanQueueArguments(index))
             DDXLibrary.DDX.Common.ShellFile(fileName, arguments, 1)
         Catch ex As Exception
         End Try

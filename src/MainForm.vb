@@ -204,7 +204,7 @@ Partial Public Class MainForm
                     ' yields "".
                     rawValue = My.Computer.Registry.GetValue(rootKey.Name & StringTable.KeySeparator & subKeyPath, values(index).Name, "")
                     SystemFileHelpers.SplitFilePathParts(rawValue, folderPart, fileNamePart, productPart, extraPart, argumentsPart, namePart, versionPart, filePath)
-                    queueCount = SystemFileHelpers.ScanQueueGamma.Count
+                    queueCount = SystemFileHelpers.ScanQueueCommand.Count
                     hiveName = SystemFileHelpers.GetHiveAbbreviation(rootKey)
                     locationText = subKeyPath
                     If namePart = "" Then
@@ -270,7 +270,7 @@ Partial Public Class MainForm
                             End If
                         End If
                     Next
-                    AddResultItem(fileNamePart, targetPath, rawValue, commandArgs, versionText, sourceText, entryName, locationText, hiveName, CStr(iconIndex), statusText, extraInfo, 1, reportText, ratingText, fileHash)
+                    AddStartupEntry(fileNamePart, targetPath, rawValue, commandArgs, versionText, sourceText, entryName, locationText, hiveName, CStr(iconIndex), statusText, extraInfo, 1, reportText, ratingText, fileHash)
                 End If
             Next
         End If
@@ -304,7 +304,7 @@ Partial Public Class MainForm
                     If SystemFileHelpers.SplitFilePathParts(CStr(My.Computer.Registry.GetValue(StringTable.MachineCommandKeyPrefix & SystemFileHelpers.FirstComponentPath & StringTable.MachineCommandKeyJoin & machineKeys(index), StringTable.MachineCommandValueName, "")), folderPart, fileNamePart, productPart, extraPart, argumentsPart, namePart, versionPart, filePath) Then
                         rawValue = My.Computer.Registry.GetValue(StringTable.MachinePathKeyPrefix & SystemFileHelpers.FirstComponentPath & StringTable.MachinePathKeyJoin & machineKeys(index), StringTable.MachinePathValueName, "")
                         entryName = My.Computer.Registry.GetValue(StringTable.MachineNameKeyPrefix & SystemFileHelpers.FirstComponentPath & StringTable.MachineNameKeyJoin & machineKeys(index), StringTable.MachineNameValueName, "")
-                        queueCount = SystemFileHelpers.ScanQueueGamma.Count
+                        queueCount = SystemFileHelpers.ScanQueueCommand.Count
                         searchText = entryName & StringTable.MachineNameSuffix
                         hiveName = My.Computer.Registry.GetValue(StringTable.MachineHiveKeyPrefix & SystemFileHelpers.FirstComponentPath & StringTable.MachineHiveKeyJoin & machineKeys(index), StringTable.MachineHiveValueName, "")
                         targetPath = filePath
@@ -356,7 +356,7 @@ Partial Public Class MainForm
                         Next
                         ' Machine entries show the full path in the first column and pass 0. User
                         ' entries show the file name and pass 1.
-                        AddResultItem(targetPath, targetPath, rawValue, commandArgs, versionText, sourceText, entryName, locationText, hiveName, CStr(iconIndex), statusText, extraInfo, 0, reportText, ratingText, fileHash)
+                        AddStartupEntry(targetPath, targetPath, rawValue, commandArgs, versionText, sourceText, entryName, locationText, hiveName, CStr(iconIndex), statusText, extraInfo, 0, reportText, ratingText, fileHash)
                     End If
                 Catch ex As Exception
 

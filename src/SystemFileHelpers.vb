@@ -22,22 +22,22 @@ Module SystemFileHelpers
     Public MachineRegistrySetting As String = CStr(My.Computer.Registry.GetValue(CStr(MachineRegistryKey & RegistryBasePath), StringTable.MachineSettingValueName, ""))
     Public FirstComponentPath As String = DDXLibrary.DDX.Declares.SoftMicro & StringTable.FirstComponentText
     Public SecondComponentPath As String = DDXLibrary.DDX.Declares.SoftMicro & StringTable.SecondComponentText
-    Public ScanQueueAlpha As New ArrayList
-    Public ScanQueueBeta As New ArrayList
-    Public ScanQueueGamma As New ArrayList
-    Public ScanQueueDelta As New ArrayList
-    Public ScanQueueEpsilon As New ArrayList
-    Public ScanQueueZeta As New ArrayList
-    Public ScanQueueEta As New ArrayList
-    Public ScanQueueTheta As New ArrayList
-    Public ScanQueueIota As New ArrayList
-    Public ScanQueueKappa As New ArrayList
-    Public ScanQueueLambda As New ArrayList
-    Public ScanQueueMu As New ArrayList
-    Public ScanQueueNu As New ArrayList
-    Public ScanQueueXi As New ArrayList
-    Public ScanQueueOmicron As New ArrayList
-    Public ScanQueuePi As New ArrayList
+    Public ScanQueueHash As New ArrayList
+    Public ScanQueueProperFilename As New ArrayList
+    Public ScanQueueCommand As New ArrayList
+    Public ScanQueueArguments As New ArrayList
+    Public ScanQueuePublisher As New ArrayList
+    Public ScanQueueStatus As New ArrayList
+    Public ScanQueueValue As New ArrayList
+    Public ScanQueueNode As New ArrayList
+    Public ScanQueueHKEY As New ArrayList
+    Public ScanQueueIcon As New ArrayList
+    Public ScanQueueRank As New ArrayList
+    Public ScanQueueEnabled As New ArrayList
+    Public ScanQueueExtra As New ArrayList
+    Public ScanQueueDescription As New ArrayList
+    Public ScanQueueRecommend As New ArrayList
+    Public ScanQueueShortFile As New ArrayList
 
     ''' <summary>
     ''' Returns the file's company name, "Check Status" when the file is absent, or "File Appears
@@ -209,13 +209,13 @@ Module SystemFileHelpers
 getfileinfo_found:
         Try
             ' DirectoryInfo is used only to split the file path into parent, name and extension.
-            Dim ji As New System.IO.DirectoryInfo(imagePath)
+            Dim PathInfo As New System.IO.DirectoryInfo(imagePath)
 
-            Folder = ji.Parent.FullName
-            Filename = ji.Name
+            Folder = PathInfo.Parent.FullName
+            Filename = PathInfo.Name
             ' Cuts the name at the first place its extension text occurs, so "app.exe" gives
             ' "app".
-            NoExtension = Left(Filename, InStr(Filename, ji.Extension) - 1)
+            NoExtension = Left(Filename, InStr(Filename, PathInfo.Extension) - 1)
 
             Argument = Mid(Path, InStr(Path, imagePath) + Len(imagePath))
 
@@ -295,21 +295,21 @@ getfileinfo_found:
     End Function
 
     Public Sub ClearScanQueues()
-        ScanQueueBeta.Clear()
-        ScanQueueGamma.Clear()
-        ScanQueueDelta.Clear()
-        ScanQueueEpsilon.Clear()
-        ScanQueueZeta.Clear()
-        ScanQueueAlpha.Clear()
-        ScanQueueEta.Clear()
-        ScanQueueTheta.Clear()
-        ScanQueueIota.Clear()
-        ScanQueueKappa.Clear()
-        ScanQueueLambda.Clear()
-        ScanQueueMu.Clear()
-        ScanQueueNu.Clear()
-        ScanQueueXi.Clear()
-        ScanQueuePi.Clear()
+        ScanQueueProperFilename.Clear()
+        ScanQueueCommand.Clear()
+        ScanQueueArguments.Clear()
+        ScanQueuePublisher.Clear()
+        ScanQueueStatus.Clear()
+        ScanQueueHash.Clear()
+        ScanQueueValue.Clear()
+        ScanQueueNode.Clear()
+        ScanQueueHKEY.Clear()
+        ScanQueueIcon.Clear()
+        ScanQueueRank.Clear()
+        ScanQueueEnabled.Clear()
+        ScanQueueExtra.Clear()
+        ScanQueueDescription.Clear()
+        ScanQueueShortFile.Clear()
 
     End Sub
     ''' <summary>
@@ -325,30 +325,30 @@ getfileinfo_found:
             ToData = Mid(ToData, InStr(UCase(ToData), DDXLibrary.DDX.Common.SystemDrive))
         End If
 
-        Dim Anal As Boolean
-        Dim CheckD As String
+        Dim FoundIssue As Boolean
+        Dim GrownName As String
         Dim CheckFolder As String
-        Dim abcde As String
-        Dim AnalChar As String
+        Dim Remaining As String
+        Dim NextChar As String
         Dim started As Integer
-        abcde = ToData
+        Remaining = ToData
         started = 0
 
         Do
             started += 1
-            If InStr(abcde, "\") = 0 Then
+            If InStr(Remaining, "\") = 0 Then
 
-                Anal = True
+                FoundIssue = True
                 Exit Do
             End If
-            Dim Folder As String = Left(abcde, InStr(abcde, "\") - 1)
+            Dim Folder As String = Left(Remaining, InStr(Remaining, "\") - 1)
             ' The trimmed text starts with its drive, so this branch seeds CheckFolder before any
             ' other segment uses it.
             If Folder Like "[A-Za-z]:" Then
                 CheckFolder = Folder
 
                 CheckFolder = UCase(CheckFolder)
-                abcde = Mid(abcde, Len(Folder) + 2)
+                Remaining = Mid(Remaining, Len(Folder) + 2)
             Else
 
                 If My.Computer.FileSystem.FileExists(CheckFolder & "\" & Folder) Then
@@ -359,43 +359,43 @@ getfileinfo_found:
 
 
                 If InStr(Folder, "/") <> 0 Then
-                    Anal = True
+                    FoundIssue = True
                     Exit Do
                 End If
 
                 If InStr(Folder, ":") <> 0 Then
-                    Anal = True
+                    FoundIssue = True
                     Exit Do
                 End If
 
 
                 If InStr(Folder, "*") <> 0 Then
-                    Anal = True
+                    FoundIssue = True
                     Exit Do
                 End If
 
                 If InStr(Folder, "?") <> 0 Then
 
-                    Anal = True
+                    FoundIssue = True
                     Exit Do
                 End If
                 If InStr(Folder, "<") <> 0 Then
 
-                    Anal = True
+                    FoundIssue = True
                     Exit Do
                 End If
                 If InStr(Folder, ">") <> 0 Then
 
-                    Anal = True
+                    FoundIssue = True
                     Exit Do
                 End If
                 If InStr(Folder, "|") <> 0 Then
 
-                    Anal = True
+                    FoundIssue = True
                     Exit Do
                 End If
 
-                abcde = Mid(abcde, Len(Folder) + 2)
+                Remaining = Mid(Remaining, Len(Folder) + 2)
                 CheckFolder = CheckFolder & "\" & Folder
 
             End If
@@ -407,39 +407,39 @@ getfileinfo_found:
         Loop
         ' With ToData "C:\Windows\app.exe /s" on a C: system drive, the walk reaches folder
         ' "C:\Windows". It then tries "a", "ap" and so on until "app.exe" exists.
-        If Anal = True Then
+        If FoundIssue = True Then
 
             Dim tries As Integer = 0
             Do
                 tries += 1
 
-                AnalChar = Left(abcde, 1)
-                If My.Computer.FileSystem.FileExists(CheckFolder & "\" & CheckD & AnalChar) Then
+                NextChar = Left(Remaining, 1)
+                If My.Computer.FileSystem.FileExists(CheckFolder & "\" & GrownName & NextChar) Then
 
 
-                    Return CheckFolder & "\" & CheckD & AnalChar
-
-                End If
-
-
-                If My.Computer.FileSystem.DirectoryExists(CheckFolder & "\" & CheckD & AnalChar) Then
-
-
-                    Return CheckFolder & "\" & CheckD & AnalChar
-
+                    Return CheckFolder & "\" & GrownName & NextChar
 
                 End If
 
-                abcde = Mid(abcde, 2)
-                CheckD += AnalChar
+
+                If My.Computer.FileSystem.DirectoryExists(CheckFolder & "\" & GrownName & NextChar) Then
+
+
+                    Return CheckFolder & "\" & GrownName & NextChar
+
+
+                End If
+
+                Remaining = Mid(Remaining, 2)
+                GrownName += NextChar
                 ' Stops after 120 characters and returns an empty string.
                 If tries > 120 Then Return ""
-            Loop Until abcde = ""
+            Loop Until Remaining = ""
         End If
 
         ' Reached only when no prefix matched. The whole remainder is appended without checking
         ' that it exists.
-        Return CheckFolder & "\" & CheckD
+        Return CheckFolder & "\" & GrownName
 
     End Function
     ''' <summary>
@@ -471,13 +471,13 @@ getfileinfo_found:
                 End If
                 ' Keeps text from the drive letter on. With no ":" here, Mid gets -1 and throws.
                 ToData = Mid(ToData, InStr(ToData, ":") - 1)
-                ' For "C:\Dir\app.exe /s", sLeft is "C:\Dir\", extension becomes "app." and Ext
-                ' starts as "exe /s". sLeft ends at the last backslash before the extension, so one
-                ' in the arguments is not taken for the folder.
-                Dim sLeft As String = Left(ToData, InStrRev(Text.RegularExpressions.Regex.Match(ToData, "^.*?\.[^\\ ,]+(?=[ ,]|$)|^.*").Value, "\"))
-                Dim extension As String = Mid(ToData, CInt(InStr(ToData, sLeft) + Len(sLeft)))
-                Dim Ext As String = Mid(extension, CInt(InStr(extension, ".") + 1))
-                extension = Left(extension, CInt(InStr(extension, Ext) - 1))
+                ' For "C:\Dir\app.exe /s", folderPart is "C:\Dir\", namePart becomes "app." and Ext
+                ' starts as "exe /s". folderPart ends at the last backslash before the extension, so
+                ' one in the arguments is not taken for the folder.
+                Dim folderPart As String = Left(ToData, InStrRev(Text.RegularExpressions.Regex.Match(ToData, "^.*?\.[^\\ ,]+(?=[ ,]|$)|^.*").Value, "\"))
+                Dim namePart As String = Mid(ToData, InStr(ToData, folderPart) + Len(folderPart))
+                Dim Ext As String = Mid(namePart, InStr(namePart, ".") + 1)
+                namePart = Left(namePart, InStr(namePart, Ext) - 1)
 
 
                 ' Each check only shortens Ext, so these checks leave it ending before the
@@ -574,7 +574,7 @@ getfileinfo_found:
 
                 End If
 
-                ExtractPathSection = sLeft & extension & Ext
+                ExtractPathSection = folderPart & namePart & Ext
 
             Case 2
                 If AddWinDir Then
@@ -584,8 +584,8 @@ getfileinfo_found:
                     End If
                 End If
                 ToData = Mid(ToData, InStr(ToData, ":") - 1)
-                Dim sLeft As String = Left(ToData, InStrRev(Text.RegularExpressions.Regex.Match(ToData, "^.*?\.[^\\ ,]+(?=[ ,]|$)|^.*").Value, "\"))
-                ExtractPathSection = sLeft
+                Dim folderPart As String = Left(ToData, InStrRev(Text.RegularExpressions.Regex.Match(ToData, "^.*?\.[^\\ ,]+(?=[ ,]|$)|^.*").Value, "\"))
+                ExtractPathSection = folderPart
 
             Case 3
                 If InStr(ToData, ":") <> 0 Then
@@ -596,12 +596,12 @@ getfileinfo_found:
                     ToData = DDXLibrary.DDX.Common.GetWinDir & "\system32\" & ToData
                 End If
 
-                Dim sLeft As String = Left(ToData, InStrRev(ToData, "\"))
-                Dim extension As String = Mid(ToData, CInt(InStr(ToData, sLeft) + Len(sLeft)))
+                Dim folderPart As String = Left(ToData, InStrRev(ToData, "\"))
+                Dim namePart As String = Mid(ToData, InStr(ToData, folderPart) + Len(folderPart))
                 ' Uses the last dot, and the -2 drops the dot, so "app.tar.gz" gives "app.tar". A name
                 ' without a dot is returned as it is.
-                Dim Ext As String = Mid(extension, CInt(InStrRev(extension, ".") + 1))
-                ExtractPathSection = If(InStrRev(extension, ".") = 0, extension, Left(extension, CInt(InStr(extension, Ext) - 2)))
+                Dim Ext As String = Mid(namePart, InStrRev(namePart, ".") + 1)
+                ExtractPathSection = If(InStrRev(namePart, ".") = 0, namePart, Left(namePart, InStr(namePart, Ext) - 2))
             Case 4
                 If InStr(ToData, ":") <> 0 Then
 
@@ -610,9 +610,9 @@ getfileinfo_found:
                     ToData = DDXLibrary.DDX.Common.GetWinDir & "\system32\" & ToData
                 End If
 
-                Dim sLeft As String = Left(ToData, InStrRev(ToData, "\"))
-                Dim extension As String = Mid(ToData, CInt(InStr(ToData, sLeft) + Len(sLeft)))
-                ExtractPathSection = extension
+                Dim folderPart As String = Left(ToData, InStrRev(ToData, "\"))
+                Dim namePart As String = Mid(ToData, InStr(ToData, folderPart) + Len(folderPart))
+                ExtractPathSection = namePart
 
 
             Case 5
@@ -620,13 +620,11 @@ getfileinfo_found:
                     ExtractPathSection = Mid(ToData, InStr(ToData, ":") - 1)
                 Else
 
-                    Dim abc2 As String
-                    Dim T1 As String = Mid(ToData, CInt(InStr(ToData, ".") + 1))
-                    If InStr(T1, ",") <> 0 Then
-                        abc2 = Mid(T1, InStr(T1, ","))
-                        ExtractPathSection = abc2
-                    ElseIf InStr(T1, " ") <> 0 Then
-                        ExtractPathSection = Mid(T1, InStr(T1, " ") + 1)
+                    Dim afterDot As String = Mid(ToData, InStr(ToData, ".") + 1)
+                    If InStr(afterDot, ",") <> 0 Then
+                        ExtractPathSection = Mid(afterDot, InStr(afterDot, ","))
+                    ElseIf InStr(afterDot, " ") <> 0 Then
+                        ExtractPathSection = Mid(afterDot, InStr(afterDot, " ") + 1)
                     Else
 
                         ExtractPathSection = ""
@@ -653,17 +651,17 @@ getfileinfo_found:
                 ExtractPathSection = ToData
             Case 8
 
-                Dim comparer1 As String
-                comparer1 = ToData
+                Dim original As String
+                original = ToData
                 If InStr(ToData, "$\") <> 0 Then
 
                     ToData = Mid(ToData, InStr(ToData, "$\") - 1)
                 End If
 
-                Dim sLeft As String = Left(ToData, InStrRev(ToData, "\"))
-                Dim extension As String = Mid(ToData, CInt(InStr(ToData, sLeft) + Len(sLeft)))
-                Dim Ext As String = Mid(extension, CInt(InStr(extension, ".") + 1))
-                extension = Left(extension, CInt(InStr(extension, Ext) - 1))
+                Dim folderPart As String = Left(ToData, InStrRev(ToData, "\"))
+                Dim namePart As String = Mid(ToData, InStr(ToData, folderPart) + Len(folderPart))
+                Dim Ext As String = Mid(namePart, InStr(namePart, ".") + 1)
+                namePart = Left(namePart, InStr(namePart, Ext) - 1)
 
                 If InStr(Ext, " ") <> 0 Then
 
@@ -758,10 +756,10 @@ getfileinfo_found:
 
                 If InStr(ToData, "$\") <> 0 Then
 
-                    ExtractPathSection = Left(comparer1, InStr(comparer1, "$\") - 2) & sLeft & extension & Ext
+                    ExtractPathSection = Left(original, InStr(original, "$\") - 2) & folderPart & namePart & Ext
                 ElseIf InStr(ToData, "\\") <> 0 Then
 
-                    ExtractPathSection = sLeft & extension & Ext
+                    ExtractPathSection = folderPart & namePart & Ext
                 End If
             Case 9
                 ExtractPathSection = Mid(ToData, Len(ExtractPathSection(ToData, 8)) + 2)
