@@ -96,22 +96,22 @@ Partial Public Class winstartup
 
             If Result = Windows.Forms.DialogResult.OK Then
                 Dim Path As String = newstartup.ButtonEdit1.Text
-                Dim CommandArgs As String = ""
-                Dim Prod As String
-                Dim CompName As String
-                Dim Path1 As String
+                Dim FullPath As String = ""
+                Dim Arguments As String
                 Dim FileName As String
-                Dim EXE As String
+                Dim Folder As String
+                Dim NoExtension As String
+                Dim ProductName As String
                 Dim Manufacturer As String
-                Dim Comment As String
+                Dim FileDescription As String
 
                 ' PathBreakdown fills all the output variables; False means the path could not be
                 ' resolved.
-                If PathBreakdown(Path, Path1, CompName, FileName, EXE, Prod, Comment, Manufacturer, CommandArgs) = True Then
-                    ' With no EXE name the file name is used as the registry value name and
-                    ' shortcut name.
-                    If EXE = "" Then
-                        EXE = FileName
+                If PathBreakdown(Path, Folder, FileName, NoExtension, ProductName, Arguments, FileDescription, Manufacturer, FullPath) = True Then
+                    ' With no product name the file name without its extension is used as the
+                    ' registry value name and shortcut name.
+                    If ProductName = "" Then
+                        ProductName = NoExtension
                     End If
 
                     ' Unchecked means the default target, the current user's Run key; an existing
@@ -119,7 +119,7 @@ Partial Public Class winstartup
                     Select Case newstartup.CheckEdit1.Checked
 
                         Case False
-                            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\" & RunLocalPath, EXE, newstartup.ButtonEdit1.Text)
+                            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\" & RunLocalPath, ProductName, newstartup.ButtonEdit1.Text)
                         Case True
                             ' RadioGroup1 picks all users (0) or the current user (1); RadioGroup2
                             ' picks a startup-folder shortcut (0), Run (1) or RunOnce (2).
@@ -127,22 +127,22 @@ Partial Public Class winstartup
                                 Case 0
                                     Select Case newstartup.RadioGroup2.SelectedIndex
                                         Case 0
-                                            BuildShortcut(AllUserStartup & "\" & EXE & ".lnk", Path1 & "\" & CompName, Path1 & "\" & CompName, Prod)
+                                            BuildShortcut(AllUserStartup & "\" & ProductName & ".lnk", Folder & "\" & FileName, Folder & "\" & FileName, Arguments)
 
                                         Case 1
-                                            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\" & RunLocalPath, EXE, newstartup.ButtonEdit1.Text)
+                                            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\" & RunLocalPath, ProductName, newstartup.ButtonEdit1.Text)
                                         Case 2
-                                            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\" & RunOnceLocalPath, EXE, newstartup.ButtonEdit1.Text)
+                                            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\" & RunOnceLocalPath, ProductName, newstartup.ButtonEdit1.Text)
                                     End Select
 
                                 Case 1
                                     Select Case newstartup.RadioGroup2.SelectedIndex
                                         Case 0
-                                            BuildShortcut(LocalUserStartup & "\" & EXE & ".lnk", Path1 & "\" & CompName, Path1 & "\" & CompName, Prod)
+                                            BuildShortcut(LocalUserStartup & "\" & ProductName & ".lnk", Folder & "\" & FileName, Folder & "\" & FileName, Arguments)
                                         Case 1
-                                            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\" & RunLocalPath, EXE, newstartup.ButtonEdit1.Text)
+                                            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\" & RunLocalPath, ProductName, newstartup.ButtonEdit1.Text)
                                         Case 2
-                                            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\" & RunOnceLocalPath, EXE, newstartup.ButtonEdit1.Text)
+                                            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\" & RunOnceLocalPath, ProductName, newstartup.ButtonEdit1.Text)
                                     End Select
                             End Select
 
@@ -151,9 +151,9 @@ Partial Public Class winstartup
                                 ' One description line per text-box line; a trailing newline
                                 ' leaves an empty last element.
                                 s = Split(newstartup.TextBox1.Text, Chr(13) + Chr(10))
-                                ' The value name joins component name and manufacturer with "|",
+                                ' The value name joins file name and manufacturer with "|",
                                 ' one multi-string per program.
-                                My.Computer.Registry.SetValue(DDX.Common.SevenFixRegistry(True) & "\StartupMgr\Apps\", CompName & "|" & Manufacturer, s, Microsoft.Win32.RegistryValueKind.MultiString)
+                                My.Computer.Registry.SetValue(DDX.Common.SevenFixRegistry(True) & "\StartupMgr\Apps\", FileName & "|" & Manufacturer, s, Microsoft.Win32.RegistryValueKind.MultiString)
                             End If
 
                     End Select

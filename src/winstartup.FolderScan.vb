@@ -4,48 +4,46 @@ Partial Public Class winstartup
     Private Sub PopulateStartup()
         Dim Filename As String
         Dim fullcommand As String
-        Dim Exists As String
+        Dim Arguments As String
         Dim Wshshell As Object
         Dim ShortcutTarget As Object
-        Dim ComparisonString As String
+        Dim Description As String
         Dim Recommend As String
         Dim location As String
         Dim MD5Hash As String
-        Dim x As Integer
-        Dim i As Integer
+        Dim ImageIndex As Integer
         Dim Status As String
         Dim Publisher As String
         Dim Rank As String
-        Dim IconName As String
-        Dim valorig As String
+        Dim ItemName As String
+        Dim ShortcutPath As String
         Dim Node As String = Nothing
         Dim Hkey As String
 
-        Dim manager_Rank As String = Nothing
+        Dim manager_Folder As String = Nothing
         Dim manager_Filename As String = Nothing
-        Dim manager_Extension As String = Nothing
-        Dim manager_Type As String = Nothing
+        Dim manager_NoExtension As String = Nothing
+        Dim manager_ProductName As String = Nothing
         Dim manager_Arguments As String = Nothing
-        Dim cpl As String = Nothing
+        Dim manager_Description As String = Nothing
         Dim manager_Publisher As String = Nothing
         Dim manager_Location As String = Nothing
 
-        Dim XpreRegKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser
         Dim Directory As String = LocalUserStartup
 
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
-        Dim manager_array_Exists() As String = Nothing
-        Dim manager_array_Prev() As String
-        Dim InitializeContent As String = ""
+        Dim MSConfigItems() As String = Nothing
+        Dim DatabaseFields() As String
+        Dim DatabaseText As String = ""
         Dim Manager_array_string() As String
         Dim manager_array_stringL() As String
 
         Try
-            ' If the file is missing or cannot be decrypted, InitializeContent stays empty.
+            ' If the file is missing or cannot be decrypted, DatabaseText stays empty.
             ' The lookups below then match nothing, and every entry keeps its registry or
             ' default description.
-            InitializeContent = mod_startupmgr.DecryptString128Bit(My.Computer.FileSystem.ReadAllText(DDXLibrary.DDX.Common.AppPath() & "\xprpdb.dat"), DDXLibrary.DDX.Common.SevenFixRegistry(True))
+            DatabaseText = mod_startupmgr.DecryptString128Bit(My.Computer.FileSystem.ReadAllText(DDXLibrary.DDX.Common.AppPath() & "\xprpdb.dat"), DDXLibrary.DDX.Common.SevenFixRegistry(True))
         Catch ex As Exception
             MsgBox("The Startup Management Database was unable to be located.  You either need to run the *Check for Updates* utility, or reinstall XP Repair Pro 5.0.", MsgBoxStyle.Information, "Database Could Not Be Located")
         End Try
@@ -53,8 +51,8 @@ Partial Public Class winstartup
         ' The lowercase copy is searched and the original is read for display. LCase leaves
         ' the line breaks alone, so both arrays have the same line count and their indexes
         ' line up.
-        Manager_array_string = Split(InitializeContent, vbCrLf)
-        manager_array_stringL = Split(LCase(InitializeContent), vbCrLf)
+        Manager_array_string = Split(DatabaseText, vbCrLf)
+        manager_array_stringL = Split(LCase(DatabaseText), vbCrLf)
 
         Try
 
@@ -79,41 +77,41 @@ Partial Public Class winstartup
                             ' With no arguments this ends in a trailing space.
                             fullcommand = ShortcutTarget & " " & Wshshell.CreateShortcut(foundfile).arguments
 
-                            IconName = GetPathFromString_Startup(foundfile, 3, True)
+                            ItemName = GetPathFromString_Startup(foundfile, 3, True)
 
                             Filename = GetPathFromString_Startup(foundfile, 4, True)
 
                             location = ShortcutTarget
 
-                            Exists = Wshshell.CreateShortcut(foundfile).arguments
+                            Arguments = Wshshell.CreateShortcut(foundfile).arguments
                             Hkey = ""
 
                             ' When the arguments name a DLL, the arguments are broken down
                             ' instead of the target.
-                            If InStr(LCase(Exists), ".dll") <> 0 Then
+                            If InStr(LCase(Arguments), ".dll") <> 0 Then
 
-                                If PathBreakdown(Trim(Exists), manager_Rank, manager_Filename, manager_Extension, manager_Type, manager_Arguments, cpl, manager_Publisher, manager_Location) = True Then
+                                If PathBreakdown(Trim(Arguments), manager_Folder, manager_Filename, manager_NoExtension, manager_ProductName, manager_Arguments, manager_Description, manager_Publisher, manager_Location) = True Then
                                     Publisher = ""
                                 End If
 
 
                             Else
 
-                                PathBreakdown(location, manager_Rank, manager_Filename, manager_Extension, manager_Type, manager_Arguments, cpl, manager_Publisher, manager_Location)
+                                PathBreakdown(location, manager_Folder, manager_Filename, manager_NoExtension, manager_ProductName, manager_Arguments, manager_Description, manager_Publisher, manager_Location)
 
                             End If
 
-                            IconName = cpl
+                            ItemName = manager_Description
                             ' Only the first index is kept, and it is stored as the row icon.
                             ' Both image lists must receive images in the same order for that
                             ' index to be valid in each.
-                            x = DDXLibrary.DDX.Common.Extract(Dataview_IL, location)
+                            ImageIndex = DDXLibrary.DDX.Common.Extract(Dataview_IL, location)
                             DDXLibrary.DDX.Common.Extract(Listview1_IL, location)
 
                             Node = Directory
                             Status = ReturnExistString(location)
                             Publisher = GetPublisher(location)
-                            valorig = foundfile
+                            ShortcutPath = foundfile
                             MD5Hash = DDXLibrary.DDX.Common.MD5File(location)
                             ' This keeps the text after the last backslash. With no backslash,
                             ' InStrRev gives 0 and the whole string is kept. Example:
@@ -127,11 +125,11 @@ Partial Public Class winstartup
                                 ' which String.Join rejects. Both cases fall to the Catch with
                                 ' the default text and rank 3, and a stored value gives rank
                                 ' 2.
-                                ComparisonString = String.Join(" ", CType(My.Computer.Registry.GetValue(DDXLibrary.DDX.Common.SevenFixRegistry(True) & "\StartupMgr\Apps\", manager_Filename & "|" & Publisher, ""), String()))
+                                Description = String.Join(" ", CType(My.Computer.Registry.GetValue(DDXLibrary.DDX.Common.SevenFixRegistry(True) & "\StartupMgr\Apps\", manager_Filename & "|" & Publisher, ""), String()))
                                 Recommend = AppendDescription(0)
                                 Rank = ReturnTrustLevel(2)
                             Catch ex As Exception
-                                ComparisonString = "There is no description in the XP Repair Pro database for this application.  You can manually change the description.  You may also submit this application to us for review by clicking on the link below."
+                                Description = "There is no description in the XP Repair Pro database for this application.  You can manually change the description.  You may also submit this application to us for review by clicking on the link below."
                                 Recommend = AppendDescription(0)
                                 Rank = ReturnTrustLevel(3)
                             End Try
@@ -144,24 +142,24 @@ Partial Public Class winstartup
                                 ' the same index.
                                 If InStr(manager_array_stringL(index), LCase(manager_Filename)) <> 0 Then
                                     'see if the publishers are the same
-                                    manager_array_Prev = Split(Manager_array_string(index), ";")
+                                    DatabaseFields = Split(Manager_array_string(index), ";")
 
                                     ' Fields are separated by ";" with quotes around each: 1
                                     ' publisher, 2 description, 3 rank, 4 recommendation. A
                                     ' matching line with fewer than five fields throws here,
                                     ' and the per-file Catch then drops the whole entry.
-                                    If LCase(manager_array_Prev(1)) = """" & LCase(Publisher) & """" Then
+                                    If LCase(DatabaseFields(1)) = """" & LCase(Publisher) & """" Then
 
                                         ' The database text replaces only the placeholder set
                                         ' in the Catch above, so this search string has to
                                         ' stay in step with that text. A description stored in
                                         ' the registry is kept, but the rank is still taken
                                         ' from the database.
-                                        If InStr(ComparisonString, "is no description") <> 0 Then
-                                            ComparisonString = Replace(manager_array_Prev(2), """", "")
-                                            Recommend = AppendDescription(Replace(manager_array_Prev(4), """", ""))
+                                        If InStr(Description, "is no description") <> 0 Then
+                                            Description = Replace(DatabaseFields(2), """", "")
+                                            Recommend = AppendDescription(Replace(DatabaseFields(4), """", ""))
                                         End If
-                                        Rank = ReturnTrustLevel(Replace(manager_array_Prev(3), """", ""))
+                                        Rank = ReturnTrustLevel(Replace(DatabaseFields(3), """", ""))
 
 
                                         Exit For
@@ -175,7 +173,7 @@ Partial Public Class winstartup
 
                             ' Enabled flag 1 marks startup-folder shortcuts; disabled
                             ' system-configuration entries are added with 0.
-                            PopulateArray(manager_Filename, location, fullcommand, Exists, Publisher, Status, IconName, Node, Hkey, x, Rank, valorig, 1, ComparisonString, Recommend, MD5Hash)
+                            PopulateArray(manager_Filename, location, fullcommand, Arguments, Publisher, Status, ItemName, Node, Hkey, ImageIndex, Rank, ShortcutPath, 1, Description, Recommend, MD5Hash)
 
                         End If
                     Catch ex As Exception
@@ -202,7 +200,7 @@ Partial Public Class winstartup
         Else
 
             Try
-                manager_array_Exists = DDXLibrary.DDX.Registry.GetAllKeys(Microsoft.Win32.Registry.LocalMachine, MSConfigStartupPath)
+                MSConfigItems = DDXLibrary.DDX.Registry.GetAllKeys(Microsoft.Win32.Registry.LocalMachine, MSConfigStartupPath)
 
             Catch ex As Exception
 
@@ -212,45 +210,44 @@ Partial Public Class winstartup
 
         ' This stays Nothing when the key is absent or GetAllKeys fails. Neither that nor an
         ' empty array adds anything.
-        If manager_array_Exists Is Nothing Then
+        If MSConfigItems Is Nothing Then
             'no action
-        ElseIf manager_array_Exists.Length > 0 Then
+        ElseIf MSConfigItems.Length > 0 Then
 
 
-            For index = 0 To manager_array_Exists.GetUpperBound(0)
+            For index = 0 To MSConfigItems.GetUpperBound(0)
 
 
                 Try
 
                     'only load entries that have a path associated with them.
-                    If PathBreakdown(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\" & MSConfigStartupPath & "\" & manager_array_Exists(index), "command", ""), manager_Rank, manager_Filename, manager_Extension, manager_Type, manager_Arguments, cpl, manager_Publisher, manager_Location) Then
+                    If PathBreakdown(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\" & MSConfigStartupPath & "\" & MSConfigItems(index), "command", ""), manager_Folder, manager_Filename, manager_NoExtension, manager_ProductName, manager_Arguments, manager_Description, manager_Publisher, manager_Location) Then
 
-                        fullcommand = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\" & MSConfigStartupPath & "\" & manager_array_Exists(index), "command", "")
-                        IconName = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\" & MSConfigStartupPath & "\" & manager_array_Exists(index), "item", "")
+                        fullcommand = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\" & MSConfigStartupPath & "\" & MSConfigItems(index), "command", "")
+                        ItemName = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\" & MSConfigStartupPath & "\" & MSConfigItems(index), "item", "")
 
-                        i = Array_Command.Count
-                        Filename = IconName & ".lnk"
+                        Filename = ItemName & ".lnk"
 
                         Hkey = ""
                         location = manager_Location
-                        Exists = manager_Arguments
+                        Arguments = manager_Arguments
 
-                        If InStr(LCase(Exists), ".dll") <> 0 Then
-                            If PathBreakdown(Trim(Exists), manager_Rank, manager_Filename, manager_Extension, manager_Type, manager_Arguments, cpl, manager_Publisher, manager_Location) = True Then
+                        If InStr(LCase(Arguments), ".dll") <> 0 Then
+                            If PathBreakdown(Trim(Arguments), manager_Folder, manager_Filename, manager_NoExtension, manager_ProductName, manager_Arguments, manager_Description, manager_Publisher, manager_Location) = True Then
                                 Publisher = ""
                             End If
                         End If
 
                         'create icon
-                        x = DDXLibrary.DDX.Common.Extract(Dataview_IL, manager_Rank & "\" & manager_Filename)
-                        DDXLibrary.DDX.Common.Extract(Listview1_IL, manager_Rank & "\" & manager_Filename)
+                        ImageIndex = DDXLibrary.DDX.Common.Extract(Dataview_IL, manager_Folder & "\" & manager_Filename)
+                        DDXLibrary.DDX.Common.Extract(Listview1_IL, manager_Folder & "\" & manager_Filename)
 
-                        valorig = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\" & MSConfigStartupPath & "\" & manager_array_Exists(index), "path", "")
+                        ShortcutPath = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\" & MSConfigStartupPath & "\" & MSConfigItems(index), "path", "")
                         Status = "Exists"
                         Publisher = manager_Publisher
                         MD5Hash = DDXLibrary.DDX.Common.MD5File(location)
 
-                        Select Case My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\" & MSConfigStartupPath & "\" & manager_array_Exists(index), "location", "")
+                        Select Case My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\" & MSConfigStartupPath & "\" & MSConfigItems(index), "location", "")
 
                             Case "Startup"
                                 Node = LocalUserStartup
@@ -264,11 +261,11 @@ Partial Public Class winstartup
                             ' This is the same lookup as for shortcuts: a stored multi-string
                             ' value gives rank 2, and anything else falls to the Catch with
                             ' rank 3.
-                            ComparisonString = String.Join(" ", CType(My.Computer.Registry.GetValue(DDXLibrary.DDX.Common.SevenFixRegistry(True) & "\StartupMgr\Apps\", manager_Filename & "|" & Publisher, ""), String()))
+                            Description = String.Join(" ", CType(My.Computer.Registry.GetValue(DDXLibrary.DDX.Common.SevenFixRegistry(True) & "\StartupMgr\Apps\", manager_Filename & "|" & Publisher, ""), String()))
                             Recommend = AppendDescription(0)
                             Rank = ReturnTrustLevel(2)
                         Catch ex As Exception
-                            ComparisonString = "No Description Available."
+                            Description = "No Description Available."
                             Recommend = AppendDescription(0)
                             Rank = ReturnTrustLevel(3)
                         End Try
@@ -276,19 +273,19 @@ Partial Public Class winstartup
                         For index2 = 0 To manager_array_stringL.GetLength(0) - 1
                             If InStr(manager_array_stringL(index2), LCase(manager_Filename)) <> 0 Then
                                 'see if the publishers are the same
-                                manager_array_Prev = Split(Manager_array_string(index2), ";")
+                                DatabaseFields = Split(Manager_array_string(index2), ";")
 
-                                If LCase(manager_array_Prev(1)) = """" & LCase(Publisher) & """" Then
+                                If LCase(DatabaseFields(1)) = """" & LCase(Publisher) & """" Then
 
                                     ' This must match the placeholder set in the Catch above,
                                     ' which differs from the one used for startup-folder
                                     ' shortcuts. Only that placeholder is replaced by the
                                     ' database description.
-                                    If InStr(ComparisonString, "No Description Available") <> 0 Then
-                                        ComparisonString = Replace(manager_array_Prev(2), """", "")
-                                        Recommend = AppendDescription(Replace(manager_array_Prev(4), """", ""))
+                                    If InStr(Description, "No Description Available") <> 0 Then
+                                        Description = Replace(DatabaseFields(2), """", "")
+                                        Recommend = AppendDescription(Replace(DatabaseFields(4), """", ""))
                                     End If
-                                    Rank = ReturnTrustLevel(Replace(manager_array_Prev(3), """", ""))
+                                    Rank = ReturnTrustLevel(Replace(DatabaseFields(3), """", ""))
 
 
                                     Exit For
@@ -302,7 +299,7 @@ Partial Public Class winstartup
 
                         ' Flag 0 marks these as disabled, so they get no row while the
                         ' active-only option is on.
-                        PopulateArray(location, location, fullcommand, Exists, Publisher, Status, IconName, Node, Hkey, x, Rank, valorig, 0, ComparisonString, Recommend, MD5Hash)
+                        PopulateArray(location, location, fullcommand, Arguments, Publisher, Status, ItemName, Node, Hkey, ImageIndex, Rank, ShortcutPath, 0, Description, Recommend, MD5Hash)
                     End If
                 Catch ex As Exception
 

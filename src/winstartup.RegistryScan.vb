@@ -102,10 +102,9 @@ Partial Public Class winstartup
         'get all keys in startup of subkey
         Dim SearchDirectory As String = Strings.Left(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData, InStrRev(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData, IO.Path.DirectorySeparatorChar) - 1)
 
-        Dim KeyFinderValue As String = Path
-        Dim Directory, FileName, Argument, Flags, ExecutablePath, DisplayName, FileIdentifier, FullPath As String
-        Dim CommandPath, CommandLine, Description, VistaPath, LocationHash, HiveKey As String
-        Dim ImageIndex, CommandCount As Integer
+        Dim Directory, FileName, NoExtension, ProductName, Arguments, FileDescription, Publisher, FullPath As String
+        Dim CommandArguments, CommandLine, Description, VistaPath, LocationHash, HiveKey As String
+        Dim ImageIndex As Integer
         Dim SearchName, KeyName, FileLocation, FileKey, TrustDescription, SystemStatus, TrustLevel, ItemName As String
         Dim ItemCount, DBCount, DBCount2 As Integer
         Me.Cursor = Cursors.WaitCursor
@@ -118,13 +117,13 @@ Partial Public Class winstartup
 
         End Try
         Dim DBLineSplit() As String
-        Dim DBSemiColonSplit() As String
+        Dim DBLineSplitLower() As String
         Dim FileDBData() As String
         ' Both arrays come from the same text split on the same line breaks, so index n is the
         ' same line in each. The lower-case copy is used for matching and the original keeps the
         ' description's casing.
         DBLineSplit = Split(DBReadString, vbCrLf)
-        DBSemiColonSplit = Split(LCase(DBReadString), vbCrLf)
+        DBLineSplitLower = Split(LCase(DBReadString), vbCrLf)
         'get the registry key
         Dim RegVals As System.Collections.Generic.List(Of CrackSoft.RegExplore.Registry.RegValue)
         Try
@@ -137,19 +136,18 @@ Partial Public Class winstartup
         If RegVals IsNot Nothing AndAlso RegVals.Count <> 0 Then
             For ItemCount = 0 To RegVals.Count - 1
                 If RegVals(ItemCount).ToString <> "" Then
-                    Dim RegValue As String = My.Computer.Registry.GetValue(H_KEY.Name & "\" & KeyFinderValue, RegVals(ItemCount).Name, "")
+                    Dim RegValue As String = My.Computer.Registry.GetValue(H_KEY.Name & "\" & Path, RegVals(ItemCount).Name, "")
                     Dim DllPath As String
                     'breakdown the path
-                    PathBreakdown(RegValue, Directory, FileName, Argument, Flags, ExecutablePath, DisplayName, FileIdentifier, FullPath)
+                    PathBreakdown(RegValue, Directory, FileName, NoExtension, ProductName, Arguments, FileDescription, Publisher, FullPath)
                     'command...
                     CommandLine = RegValue
-                    CommandCount = Array_Command.Count
                     'HiveKey...
                     HiveKey = ConvertHiveto4Letters(H_KEY)
                     'Key Name...
-                    KeyName = KeyFinderValue
+                    KeyName = Path
                     'Item Name...
-                    If DisplayName = "" Then
+                    If FileDescription = "" Then
                         ItemName = RegVals(ItemCount).Name
                     Else
                         ItemName = RegVals(ItemCount).Name
@@ -158,9 +156,9 @@ Partial Public Class winstartup
                     VistaPath = ""
                     'location...
                     FileLocation = FullPath
-                    CommandPath = ExecutablePath
-                    If InStr(LCase(CommandPath), ".dll") <> 0 Then
-                        If PathBreakdown(Trim(CommandPath), Directory, FileName, Argument, Flags, ExecutablePath, DisplayName, FileIdentifier, FullPath) = True Then
+                    CommandArguments = Arguments
+                    If InStr(LCase(CommandArguments), ".dll") <> 0 Then
+                        If PathBreakdown(Trim(CommandArguments), Directory, FileName, NoExtension, ProductName, Arguments, FileDescription, Publisher, FullPath) = True Then
                             DllPath = ""
                         End If
                     End If
@@ -169,10 +167,10 @@ Partial Public Class winstartup
                     ImageIndex = DDXLibrary.DDX.Common.Extract(Dataview_IL, Directory & "\" & FileName)
 
                     DDXLibrary.DDX.Common.Extract(Listview1_IL, Directory & "\" & FileName)
-                    SearchName = Argument
+                    SearchName = NoExtension
                     'does it exist
                     SystemStatus = "Exists"
-                    FileKey = FileIdentifier
+                    FileKey = Publisher
                     'MD5 Hash
                     LocationHash = DDXLibrary.DDX.Common.MD5File(FileLocation)
                     'Description
@@ -198,8 +196,8 @@ Partial Public Class winstartup
                     ' A line like "a";"k";"text";"1";"2" gives "Trusted" and the
                     ' beneficial-features text. A matching line needs at least five fields, and
                     ' fields 3 and 4 must be whole numbers. The first line whose key matches wins.
-                    For DBCount = 0 To DBSemiColonSplit.GetLength(0) - 1
-                        If InStr(DBSemiColonSplit(DBCount), LCase(SearchName)) <> 0 Then
+                    For DBCount = 0 To DBLineSplitLower.GetLength(0) - 1
+                        If InStr(DBLineSplitLower(DBCount), LCase(SearchName)) <> 0 Then
                             'oh hey, there's a match yall.
                             FileDBData = Split(DBLineSplit(DBCount), ";")
                             ' The substring match above is loose, so this exact comparison of the
@@ -218,7 +216,7 @@ Partial Public Class winstartup
                         End If
                     Next
                     ' Registry entries pass 1 here and the msconfig entries below pass 0.
-                    PopulateArray(FileName, FileLocation, CommandLine, CommandPath, FileKey,
+                    PopulateArray(FileName, FileLocation, CommandLine, CommandArguments, FileKey,
                                     SystemStatus, ItemName, KeyName, HiveKey,
                                     CStr(ImageIndex), TrustLevel, VistaPath, 1, Description, TrustDescription, LocationHash)
                 End If
@@ -243,19 +241,18 @@ Partial Public Class winstartup
                 ' Each msconfig item has its own Try, so one broken entry is skipped and the rest
                 ' still load.
                 Try
-                    If PathBreakdown(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\" & MSConfigPath & "\" & MSConfigItems(ItemCount), "command", ""), Directory, FileName, Argument, Flags, ExecutablePath, DisplayName, FileIdentifier, FullPath) = True Then
+                    If PathBreakdown(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\" & MSConfigPath & "\" & MSConfigItems(ItemCount), "command", ""), Directory, FileName, NoExtension, ProductName, Arguments, FileDescription, Publisher, FullPath) = True Then
                         Dim DllPath As String
                         CommandLine = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\" & MSConfigPath & "\" & MSConfigItems(ItemCount), "command", "")
                         ItemName = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\" & MSConfigPath & "\" & MSConfigItems(ItemCount), "item", "")
-                        CommandCount = Array_Command.Count
                         SearchName = ItemName & ".lnk"
                         'Application START UP KEY
                         HiveKey = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\" & MSConfigPath & "\" & MSConfigItems(ItemCount), "hkey", "")
                         FileLocation = FullPath
                         'command path cmdpath
-                        CommandPath = ExecutablePath
-                        If InStr(LCase(CommandPath), ".dll") <> 0 Then
-                            If PathBreakdown(Trim(CommandPath), Directory, FileName, Argument, Flags, ExecutablePath, DisplayName, FileIdentifier, FullPath) = True Then
+                        CommandArguments = Arguments
+                        If InStr(LCase(CommandArguments), ".dll") <> 0 Then
+                            If PathBreakdown(Trim(CommandArguments), Directory, FileName, NoExtension, ProductName, Arguments, FileDescription, Publisher, FullPath) = True Then
                                 DllPath = ""
                             End If
                         End If
@@ -265,7 +262,7 @@ Partial Public Class winstartup
                         DDXLibrary.DDX.Common.Extract(Listview1_IL, Directory & "\" & FileName)
                         VistaPath = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\" & MSConfigPath & "\" & MSConfigItems(ItemCount), "path", "")
                         SystemStatus = "Exists"
-                        FileKey = FileIdentifier
+                        FileKey = Publisher
                         LocationHash = DDXLibrary.DDX.Common.MD5File(FileLocation)
                         ' A location of "Startup" or "Common Startup" replaces the key name read
                         ' above with LocalUserStartup or AllUserStartup. Any other location keeps
@@ -288,10 +285,10 @@ Partial Public Class winstartup
                             TrustLevel = ReturnTrustLevel(3)
                         End Try
 
-                        For DBCount2 = 0 To DBSemiColonSplit.GetLength(0) - 1
+                        For DBCount2 = 0 To DBLineSplitLower.GetLength(0) - 1
                             ' Unlike the Run scan, matching here uses the file name, not the
-                            ' argument.
-                            If InStr(DBSemiColonSplit(DBCount2), LCase(FileName)) <> 0 Then
+                            ' name without its extension.
+                            If InStr(DBLineSplitLower(DBCount2), LCase(FileName)) <> 0 Then
                                 'oh hey, there's a match yall.
                                 FileDBData = Split(DBLineSplit(DBCount2), ";")
                                 If LCase(FileDBData(1)) = """" & LCase(FileKey) & """" Then
@@ -305,7 +302,7 @@ Partial Public Class winstartup
                                 End If
                             End If
                         Next
-                        PopulateArray(FileLocation, FileLocation, CommandLine, CommandPath, FileKey,
+                        PopulateArray(FileLocation, FileLocation, CommandLine, CommandArguments, FileKey,
                                         SystemStatus, ItemName, KeyName, HiveKey,
                                         CStr(ImageIndex), TrustLevel, VistaPath, 0, Description, TrustDescription, LocationHash)
 

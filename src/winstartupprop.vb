@@ -188,20 +188,20 @@ Public Class winstartupprop
         Dim ArrayID As Integer = winstartup.RichListView1.FocusedItem.Tag
 
         ' Declare the Variables that store the filenames
-        Dim Dir As String
-        Dim File As String
-        Dim Ext As String = ""
+        Dim Folder As String
         Dim FileName As String
+        Dim NoExtension As String = ""
+        Dim ProductName As String
         Dim Args As String
-        Dim Extra1 As String = ""
-        Dim MSCfgName As String
-        Dim Extra2 As String = ""
+        Dim FileComments As String = ""
+        Dim Publisher As String
+        Dim FullPath As String = ""
 
         Dim NewCommand As String = ButtonEdit1.Text
         Dim OldCommand As String = NewCommand
 
         ' A False result ends the handler before anything is deleted or written.
-        If PathBreakdown(OldCommand, Dir, File, Ext, FileName, Args, Extra1, MSCfgName, Extra2) = False Then
+        If PathBreakdown(OldCommand, Folder, FileName, NoExtension, ProductName, Args, FileComments, Publisher, FullPath) = False Then
             ddxMsg.DisplayLocal("The path does not exist.", "Missing Path", ddxMsg.DDXButtons.OK, DDX.Common.GetFileImage("res_32x32_info"), MessageBoxDefaultButton.Button1, "OK", "OK", "OK")
             Exit Sub
         End If
@@ -235,9 +235,9 @@ Public Class winstartupprop
                     ' Now create the new entry:
 
                     If ImageComboBoxEdit1.SelectedIndex = 0 Then
-                        BuildShortcut(AllUserStartup & "\" & FileName & ".lnk", Dir & "\" & File, Dir & "\" & File, Args)
+                        BuildShortcut(AllUserStartup & "\" & ProductName & ".lnk", Folder & "\" & FileName, Folder & "\" & FileName, Args)
                     ElseIf ImageComboBoxEdit1.SelectedIndex = 1 Then
-                        BuildShortcut(LocalUserStartup & "\" & FileName & ".lnk", Dir & "\" & File, Dir & "\" & File, Args)
+                        BuildShortcut(LocalUserStartup & "\" & ProductName & ".lnk", Folder & "\" & FileName, Folder & "\" & FileName, Args)
                     ElseIf ImageComboBoxEdit1.SelectedIndex = 2 Then
                         ' The value name is kept from the old entry, so only the location and the
                         ' command change.
@@ -290,48 +290,48 @@ Public Class winstartupprop
                     '' Restore the startup registry folder back to the chosen users folder
 
                     If ImageComboBoxEdit1.SelectedIndex = 0 Or ImageComboBoxEdit1.SelectedIndex = 1 Then
-                        MSCFGReg = "HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Shared Tools\MSConfig\startupfolder\" & Replace(StartupDir, IO.Path.DirectorySeparatorChar, "^") & "^" & FileName & ".lnk"
+                        MSCFGReg = "HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Shared Tools\MSConfig\startupfolder\" & Replace(StartupDir, IO.Path.DirectorySeparatorChar, "^") & "^" & ProductName & ".lnk"
 
                         ' The backup shortcut comes first, so no record is written for one that can't be
                         ' made.
-                        BuildShortcut(DDX.Common.GetWinDir & "\pss\" & FileName & ".lnk", Dir & "\" & File, Dir & "\" & File, Args)
+                        BuildShortcut(DDX.Common.GetWinDir & "\pss\" & ProductName & ".lnk", Folder & "\" & FileName, Folder & "\" & FileName, Args)
 
                         Try
                             ' RenameFile takes a bare new name, not a path. It throws if that name
                             ' already exists, so the catch deletes the old backup and tries once
                             ' more.
-                            My.Computer.FileSystem.RenameFile(DDX.Common.GetWinDir & "\pss\" & FileName & ".lnk", FileName & ".lnk" & RegLoc)
+                            My.Computer.FileSystem.RenameFile(DDX.Common.GetWinDir & "\pss\" & ProductName & ".lnk", ProductName & ".lnk" & RegLoc)
                         Catch ex As Exception
-                            Kill(DDX.Common.GetWinDir & "\pss\" & FileName & ".lnk" & RegLoc)
+                            Kill(DDX.Common.GetWinDir & "\pss\" & ProductName & ".lnk" & RegLoc)
                             Application.DoEvents()
-                            My.Computer.FileSystem.RenameFile(DDX.Common.GetWinDir & "\pss\" & FileName & ".lnk", FileName & ".lnk" & RegLoc)
+                            My.Computer.FileSystem.RenameFile(DDX.Common.GetWinDir & "\pss\" & ProductName & ".lnk", ProductName & ".lnk" & RegLoc)
                         End Try
 
                         My.Computer.Registry.SetValue(MSCFGReg, "command", NewCommand)
-                        My.Computer.Registry.SetValue(MSCFGReg, "item", FileName)
+                        My.Computer.Registry.SetValue(MSCFGReg, "item", ProductName)
                         My.Computer.Registry.SetValue(MSCFGReg, "location", RegLoc)
                         ' Joined with the path separator, so the key above is this path with "^".
-                        My.Computer.Registry.SetValue(MSCFGReg, "path", StartupDir & IO.Path.DirectorySeparatorChar & FileName & ".lnk")
+                        My.Computer.Registry.SetValue(MSCFGReg, "path", StartupDir & IO.Path.DirectorySeparatorChar & ProductName & ".lnk")
                         ' The backup file name is the shortcut name with RegLoc appended, for
                         ' example "app.lnkCommon Startup".
-                        My.Computer.Registry.SetValue(MSCFGReg, "backup", DDX.Common.GetWinDir & "\pss\" & FileName & ".lnk" & RegLoc)
+                        My.Computer.Registry.SetValue(MSCFGReg, "backup", DDX.Common.GetWinDir & "\pss\" & ProductName & ".lnk" & RegLoc)
                     End If
 
-                    Dim Array_HKEY_Temp As String
-                    Dim Array_Key_Temp As String
+                    Dim NewHkey As String
+                    Dim NewKey As String
 
                     If ImageComboBoxEdit1.SelectedIndex = 2 Then
-                        Array_HKEY_Temp = "HKLM"
-                        Array_Key_Temp = Run
+                        NewHkey = "HKLM"
+                        NewKey = Run
                     ElseIf ImageComboBoxEdit1.SelectedIndex = 3 Then
-                        Array_HKEY_Temp = "HKCU"
-                        Array_Key_Temp = Run
+                        NewHkey = "HKCU"
+                        NewKey = Run
                     ElseIf ImageComboBoxEdit1.SelectedIndex = 4 Then
-                        Array_HKEY_Temp = "HKLM"
-                        Array_Key_Temp = RunOnce
+                        NewHkey = "HKLM"
+                        NewKey = RunOnce
                     ElseIf ImageComboBoxEdit1.SelectedIndex = 5 Then
-                        Array_HKEY_Temp = "HKCU"
-                        Array_Key_Temp = RunOnce
+                        NewHkey = "HKCU"
+                        NewKey = RunOnce
                     End If
 
                     ' This covers indexes 2 to 5. With no selection (-1), nothing is written here.
@@ -339,9 +339,9 @@ Public Class winstartupprop
                         MSCFGReg = "HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Shared Tools\MSConfig\startupreg\" & Array_Value(ArrayID)
 
                         My.Computer.Registry.SetValue(MSCFGReg, "command", NewCommand)
-                        My.Computer.Registry.SetValue(MSCFGReg, "hkey", Array_HKEY_Temp)
+                        My.Computer.Registry.SetValue(MSCFGReg, "hkey", NewHkey)
                         My.Computer.Registry.SetValue(MSCFGReg, "item", Array_Value(ArrayID))
-                        My.Computer.Registry.SetValue(MSCFGReg, "key", Array_Key_Temp)
+                        My.Computer.Registry.SetValue(MSCFGReg, "key", NewKey)
                         ' The 0 is stored as a string value, not a DWORD.
                         My.Computer.Registry.SetValue(MSCFGReg, "inimapping", 0, Microsoft.Win32.RegistryValueKind.String)
                     End If
@@ -374,9 +374,9 @@ Public Class winstartupprop
             Dim DescReg As String = DDX.Common.SevenFixRegistry(True) & "\StartupMgr\Apps\"
             Dim DescMultiString() As String = (TextBox1.Text).Split(ControlChars.Cr)
 
-            ' File and MSCfgName come from PathBreakdown, so the value name follows the new path,
+            ' FileName and Publisher come from PathBreakdown, so the value name follows the new path,
             ' not the old one.
-            My.Computer.Registry.SetValue(DescReg, File & "|" & MSCfgName, DescMultiString, Microsoft.Win32.RegistryValueKind.MultiString)
+            My.Computer.Registry.SetValue(DescReg, FileName & "|" & Publisher, DescMultiString, Microsoft.Win32.RegistryValueKind.MultiString)
         End If
 
     End Sub
