@@ -150,7 +150,7 @@ Partial Public Class winstartup
                                 Dim s() As String
                                 ' One description line per text-box line; a trailing newline
                                 ' leaves an empty last element.
-                                s = Split(newstartup.TextBox1.Text, Chr(13) + Chr(10))
+                                s = Split(newstartup.TextBox1.Text, vbCrLf)
                                 ' The value name joins file name and manufacturer with "|",
                                 ' one multi-string per program.
                                 My.Computer.Registry.SetValue(DDX.Common.SevenFixRegistry(True) & "\StartupMgr\Apps\", FileName & "|" & Manufacturer, s, Microsoft.Win32.RegistryValueKind.MultiString)
@@ -161,7 +161,7 @@ Partial Public Class winstartup
                     RefreshAll()
                     Exit Do
                 Else
-                    ddxMsg.DisplayLocal("The path you have selected does not exist.  Please enter a correct path before continuing.", "Invalid Path", 0, DDX.Common.GetFileImage("res_32x32_critical"), MessageBoxDefaultButton.Button1, "OK", "OK", "OK")
+                    ddxMsg.DisplayLocal("The path you have selected does not exist.  Please enter a correct path before continuing.", "Invalid Path", ddxMsg.DDXButtons.OK, DDX.Common.GetFileImage("res_32x32_critical"), MessageBoxDefaultButton.Button1, "OK", "OK", "OK")
                 End If
             Else
                 Exit Do
@@ -306,7 +306,7 @@ Partial Public Class winstartup
         Try
             ' Button2 (Cancel) is the default, so deleting needs an explicit choice; a failure below
             ' is shown and the list is refreshed to what is left.
-            Dim Result As DialogResult = ddxMsg.DisplayLocal(Array_Value(ID) & Chr(13) + Chr(10) & Chr(13) + Chr(10) & "Are you sure you want to delete this startup entry?" & Chr(13) + Chr(10) & Chr(13) + Chr(10) & "Note:  If you uncheck an item, it will not start with Windows but will remain available to re-enable it later.", "Confirm Delete", 1, DDX.Common.GetFileImage("res_32x32_info"), MessageBoxDefaultButton.Button2, "Delete", "Cancel", "OK")
+            Dim Result As DialogResult = ddxMsg.DisplayLocal(Array_Value(ID) & vbCrLf & vbCrLf & "Are you sure you want to delete this startup entry?" & vbCrLf & vbCrLf & "Note:  If you uncheck an item, it will not start with Windows but will remain available to re-enable it later.", "Confirm Delete", ddxMsg.DDXButtons.OKCancel, DDX.Common.GetFileImage("res_32x32_info"), MessageBoxDefaultButton.Button2, "Delete", "Cancel", "OK")
             If Result = Windows.Forms.DialogResult.Yes Then
                 ' Unchecked items are disabled entries kept under the MSConfig keys in HKLM, so
                 ' deleting one removes that key rather than the live entry.
@@ -335,7 +335,7 @@ Partial Public Class winstartup
                 RefreshAll()
             End If
         Catch ex As Exception
-            ddxMsg.DisplayLocal("The startup entry could not be deleted." & Chr(13) + Chr(10) & Chr(13) + Chr(10) & ex.Message, "Delete Failed", 0, DDX.Common.GetFileImage("res_32x32_critical"), MessageBoxDefaultButton.Button1, "OK", "OK", "OK")
+            ddxMsg.DisplayLocal("The startup entry could not be deleted." & vbCrLf & vbCrLf & ex.Message, "Delete Failed", ddxMsg.DDXButtons.OK, DDX.Common.GetFileImage("res_32x32_critical"), MessageBoxDefaultButton.Button1, "OK", "OK", "OK")
             RefreshAll()
         End Try
     End Sub
@@ -465,7 +465,7 @@ Partial Public Class winstartup
             Case True
                 ' Only a Yes goes on to enable an entry whose file is missing.
                 If Array_Status(ID) = "Missing" Then
-                    If ddxMsg.DisplayLocal("The file this entry starts could not be found." & Chr(13) + Chr(10) & Chr(13) + Chr(10) & "Enable it anyway?", "Missing File", ddxMsg.DDXButtons.OKCancel, DDX.Common.GetFileImage("res_32x32_critical"), MessageBoxDefaultButton.Button1, "Enable", "Cancel", "OK") <> Windows.Forms.DialogResult.Yes Then
+                    If ddxMsg.DisplayLocal("The file this entry starts could not be found." & vbCrLf & vbCrLf & "Enable it anyway?", "Missing File", ddxMsg.DDXButtons.OKCancel, DDX.Common.GetFileImage("res_32x32_critical"), MessageBoxDefaultButton.Button1, "Enable", "Cancel", "OK") <> Windows.Forms.DialogResult.Yes Then
                         Exit Sub
                     End If
                 End If
@@ -588,7 +588,7 @@ Partial Public Class winstartup
     End Sub
 
     Private Sub BarButtonItem14_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem14.ItemClick
-        ddxMsg.DisplayLocal(My.Application.Info.Title & Chr(13) + Chr(10) & "Version " & My.Application.Info.Version.ToString, "About", 0, DDX.Common.GetFileImage("res_32x32_info"), MessageBoxDefaultButton.Button1, "OK", "OK", "OK")
+        ddxMsg.DisplayLocal(My.Application.Info.Title & vbCrLf & "Version " & My.Application.Info.Version.ToString, "About", ddxMsg.DDXButtons.OK, DDX.Common.GetFileImage("res_32x32_info"), MessageBoxDefaultButton.Button1, "OK", "OK", "OK")
     End Sub
 
     Private Sub BarButtonItem11_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem11.ItemClick, BarButtonItem28.ItemClick

@@ -256,7 +256,7 @@ Public Class winstartupprop
                     ElseIf My.Computer.Registry.GetValue(OldKey, Array_Value(ArrayID), Nothing) Is Nothing Then
                         My.Computer.Registry.SetValue(OldKey, Array_Value(ArrayID), Array_Command(ArrayID))
                     End If
-                    ddxMsg.DisplayLocal("The startup entry could not be saved." & Chr(13) + Chr(10) & Chr(13) + Chr(10) & ex.Message, "Save Failed", ddxMsg.DDXButtons.OK, DDX.Common.GetFileImage("res_32x32_critical"), MessageBoxDefaultButton.Button1, "OK", "OK", "OK")
+                    ddxMsg.DisplayLocal("The startup entry could not be saved." & vbCrLf & vbCrLf & ex.Message, "Save Failed", ddxMsg.DDXButtons.OK, DDX.Common.GetFileImage("res_32x32_critical"), MessageBoxDefaultButton.Button1, "OK", "OK", "OK")
                     Exit Sub
                 End Try
 
@@ -361,7 +361,7 @@ Public Class winstartupprop
                     If LCase("HKEY_LOCAL_MACHINE\" & OldReg) <> LCase(MSCFGReg) Then DDX.Registry.DeleteKey(Registry.LocalMachine, OldReg)
 
                 Catch ex As Exception
-                    ddxMsg.DisplayLocal("The startup entry could not be saved." & Chr(13) + Chr(10) & Chr(13) + Chr(10) & ex.Message, "Save Failed", ddxMsg.DDXButtons.OK, DDX.Common.GetFileImage("res_32x32_critical"), MessageBoxDefaultButton.Button1, "OK", "OK", "OK")
+                    ddxMsg.DisplayLocal("The startup entry could not be saved." & vbCrLf & vbCrLf & ex.Message, "Save Failed", ddxMsg.DDXButtons.OK, DDX.Common.GetFileImage("res_32x32_critical"), MessageBoxDefaultButton.Button1, "OK", "OK", "OK")
                     Exit Sub
                 End Try
 
