@@ -85,7 +85,7 @@ Module mod_startupmgr
 
     Dim bytValue() As Byte
     Dim bytKey() As Byte
-    Dim bytEncypted() As Byte
+    Dim bytDecrypted() As Byte
     ' The same fixed IV must have been used when the string was encrypted, or the decryptor
     ' produces garbage or throws a padding error.
     Dim bytIV() As Byte = {121, 241, 10, 1, 132, 74, 11, 39, 255, 91, 45, 78, 14, 211, 22, 62}
@@ -121,7 +121,7 @@ Module mod_startupmgr
 
     'Should always be bigger.
 
-    ReDim bytEncypted(bytValue.Length)
+    ReDim bytDecrypted(bytValue.Length)
 
     ' FromBase64String runs before the Try, so input that is not Base64 throws to the caller
     ' instead of being swallowed.
@@ -135,7 +135,7 @@ Module mod_startupmgr
 
       'Read in and decrypt.
 
-      objCryptoStream.Read(bytEncypted, 0, bytEncypted.Length)
+      objCryptoStream.Read(bytDecrypted, 0, bytDecrypted.Length)
 
       'Close up.
 
@@ -151,7 +151,7 @@ Module mod_startupmgr
 
     ' Removes the trailing zero bytes left in the unused part of the buffer. If decryption failed,
     ' only what Read managed to fill is returned.
-    DecryptString128Bit = DDXLibrary.DDX.Common.StripNullCharacters(System.Text.Encoding.ASCII.GetString(bytEncypted))
+    DecryptString128Bit = DDXLibrary.DDX.Common.StripNullCharacters(System.Text.Encoding.ASCII.GetString(bytDecrypted))
 
   End Function
 
@@ -323,7 +323,7 @@ Module mod_startupmgr
   Function GetPathFromString(ByVal ToData As String) As String
 
     Dim TempData As String
-    Dim TempData2 As String
+    Dim Remaining As String
     Dim TempDir As String
     Dim FoundIssue As Boolean
     Dim TempFileName As String
@@ -337,17 +337,17 @@ Module mod_startupmgr
     If UCase(Left(ToData, 3)) <> SystemDrive() AndAlso InStr(UCase(ToData), SystemDrive) <> 0 Then
       ToData = Mid(ToData, InStr(UCase(ToData), SystemDrive))
     End If
-    TempData2 = ToData
+    Remaining = ToData
     Do
       Safety = Safety + 1
-      If InStr(TempData2, "\") = 0 Then
+      If InStr(Remaining, "\") = 0 Then
         FoundIssue = True
         Exit Do
       End If
-      TempData = Left(TempData2, InStr(TempData2, "\") - 1)
+      TempData = Left(Remaining, InStr(Remaining, "\") - 1)
       If TempData Like "[A-Za-z]:" Then
         TempDir = UCase(TempData)
-        TempData2 = Mid(TempData2, Len(TempData) + 2)
+        Remaining = Mid(Remaining, Len(TempData) + 2)
       Else
         My.Computer.FileSystem.DirectoryExists(TempDir + "\" + TempData)
         If My.Computer.FileSystem.FileExists(TempDir + "\" + TempData) Then
@@ -376,7 +376,7 @@ Module mod_startupmgr
             FoundIssue = True
             Exit Do
           Else
-            TempData2 = Mid(TempData2, Len(TempData) + 2)
+            Remaining = Mid(Remaining, Len(TempData) + 2)
             TempDir = TempDir + "\" + TempData
           End If
 
@@ -391,12 +391,12 @@ Module mod_startupmgr
     Loop
 
     If FoundIssue = True Then
-      Dim TempData4 As Integer = 0
+      Dim Tries As Integer = 0
       ' For "app.exe /s" in an existing folder, this tries "a", "ap" and so on up to "app.exe",
       ' then returns it. It gives up after 120 characters.
       Do
-        TempData4 = TempData4 + 1
-        TempData = Left(TempData2, 1)
+        Tries = Tries + 1
+        TempData = Left(Remaining, 1)
         If My.Computer.FileSystem.FileExists(TempDir + "\" + TempFileName + TempData) Then
           ProperPath = TempDir + "\" + TempFileName + TempData
           Return ProperPath
@@ -404,14 +404,14 @@ Module mod_startupmgr
           ProperPath = TempDir + "\" + TempFileName + TempData
           Return ProperPath
         Else
-          TempData2 = Mid(TempData2, 2)
+          Remaining = Mid(Remaining, 2)
           TempFileName = TempFileName + TempData
-          If TempData4 > 120 Then
+          If Tries > 120 Then
             ProperPath = ""
             Return ProperPath
           End If
         End If
-      Loop Until TempData2 = ""
+      Loop Until Remaining = ""
     End If
 
     ProperPath = TempDir + "\" + TempFileName
@@ -569,7 +569,7 @@ Module mod_startupmgr
           Return ""
         End If
       Case 8
-        Dim TempData2 As String = ToData
+        Dim Original As String = ToData
         If InStr(ToData, "$\") <> 0 Then
           ToData = Mid(ToData, InStr(ToData, "$\") - 1)
         End If
@@ -629,7 +629,7 @@ Module mod_startupmgr
           TempExt = Left(TempExt, InStr(TempExt, "`") - 1)
         End If
         If InStr(ToData, "$\") <> 0 Then
-          Return Left(TempData2, InStr(TempData2, "$\") - 2) + TempFolder + TempData + TempExt
+          Return Left(Original, InStr(Original, "$\") - 2) + TempFolder + TempData + TempExt
         ElseIf InStr(ToData, "\\") <> 0 Then
           Return TempFolder + TempData + TempExt
         End If

@@ -439,7 +439,7 @@ Partial Public Class winstartup
         ' saved as 0, the normal state.
         Select Case WindowState
             Case FormWindowState.Maximized
-                tempstate = CInt(WindowState)
+                tempstate = WindowState
                 WindowState = FormWindowState.Normal
             Case FormWindowState.Minimized
                 Visible = True

@@ -218,7 +218,7 @@ Partial Public Class winstartup
                     ' Registry entries pass 1 here and the msconfig entries below pass 0.
                     PopulateArray(FileName, FileLocation, CommandLine, CommandArguments, FileKey,
                                     SystemStatus, ItemName, KeyName, HiveKey,
-                                    CStr(ImageIndex), TrustLevel, VistaPath, 1, Description, TrustDescription, LocationHash)
+                                    ImageIndex, TrustLevel, VistaPath, 1, Description, TrustDescription, LocationHash)
                 End If
             Next
         End If
@@ -304,7 +304,7 @@ Partial Public Class winstartup
                         Next
                         PopulateArray(FileLocation, FileLocation, CommandLine, CommandArguments, FileKey,
                                         SystemStatus, ItemName, KeyName, HiveKey,
-                                        CStr(ImageIndex), TrustLevel, VistaPath, 0, Description, TrustDescription, LocationHash)
+                                        ImageIndex, TrustLevel, VistaPath, 0, Description, TrustDescription, LocationHash)
 
 
                     End If
