@@ -35,13 +35,13 @@ Public Class newstartup
 
     End Sub
 
-    Private Sub newstartprogram_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub newstartup_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         ' Read again on each activation so a changed always-on-top setting takes effect; a missing
         ' value reads as 0, meaning not topmost.
         Me.TopMost = DDXLibrary.DDX.Registry.RegIntegerRead("Main", "AlwaysonTop", 0) <> 0
     End Sub
 
-    Private Sub newstartprogram_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub newstartup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.TopMost = DDXLibrary.DDX.Registry.RegIntegerRead("Main", "AlwaysonTop", 0) <> 0
         Me.Height = 269
         XtraTabControl1.Visible = False

@@ -393,7 +393,6 @@ Partial Public Class winstartup
             lvmanagerSubItem.Text = Array_Rank(i)
 
             'handle unknown icons
-            Dim valhi As String = ""
             ' Only these four rank texts get an image; any other rank shows as plain text.
             Select Case Array_Rank(i)
                 Case "Trusted"
