@@ -197,8 +197,8 @@ Partial Public Class MainForm
             Catch ex As Exception
                 Exit Sub
             End Try
-            ' Command, Value and Publisher are escaped one by one, so the separators from StringTable
-            ' stay literal. RndNum adds a different value to each request.
+            ' Command, Value and Publisher are escaped one by one, so the separators from
+            ' StringTable stay literal. RndNum adds a different value to each request.
             Dim sURL As Object = Common.Domain("") & StringTable.SearchUrlPath & SystemFileHelpers.EscapeUrlCharacters(CStr(SystemFileHelpers.ScanQueueCommand(iArray))) & StringTable.SearchUrlNameParam & SystemFileHelpers.EscapeUrlCharacters(CStr(SystemFileHelpers.ScanQueueValue(iArray))) & StringTable.SearchUrlFileParam & SystemFileHelpers.EscapeUrlCharacters(CStr(SystemFileHelpers.ScanQueuePublisher(iArray))) & StringTable.SearchUrlRandomParam & Common.RndNum() & StringTable.SearchUrlSuffix
             ' Calls the public static method of Microsoft.VisualBasic.Strings named by
             ' StringTable.SearchHashFunction on the ScanQueueValue entry. That result is MD5-hashed and

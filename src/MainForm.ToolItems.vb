@@ -11,9 +11,9 @@ Partial Public Class MainForm
     Private Sub LaunchItem_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         Try
             Dim arguments As String, fileName As String
-            ' The focused row's Tag holds an index into both ScanQueueProperFilename and ScanQueueArguments, so
-            ' the two lists must stay aligned entry for entry. If no row is focused or the launch
-            ' fails, the exception ends the handler quietly.
+            ' The focused row's Tag holds an index into both ScanQueueProperFilename and
+            ' ScanQueueArguments, so the two lists must stay aligned entry for entry. If no row is
+            ' focused or the launch fails, the exception ends the handler quietly.
             Dim index As Integer = CInt(CType(ResultsList.FocusedItem, LidorSystems.IntegralUI.ObjectBase).Tag)
             fileName = CStr(SystemFileHelpers.ScanQueueProperFilename(index))
             arguments = CStr(SystemFileHelpers.ScanQueueArguments(index))
